@@ -1,0 +1,56 @@
+Partial Class ReportModule
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents SpecialReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportBeforeUploadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvalidLengthOfPPANToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvalidLengthOfPRANToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListOfPersonsPRANNotMatchingWithIPASSRecordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataFromDataNotSendTableToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListOfInvalidPRANInEmpDetailFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmpFoundInNPSButNotInEmpDetailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmpFoundInEmpdetailButNotInNPSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataInNpsButNotInUploadDataNsdlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WorkshopBUNotFoundToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NPSNumberNotFoundInUploadTableFromInstallationToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PRANLessTotalToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BalanceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoreThanZeroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LessThanZeroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataForCountToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InputToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OutputToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

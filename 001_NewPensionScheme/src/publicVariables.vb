@@ -1,0 +1,286 @@
+Module publicVariables
+
+
+    Public pUserCompany As String
+
+    Public pSender As String
+
+
+    Public pPAO As String
+
+
+
+    Public pYear As Integer
+
+    Public pMonth As Integer
+
+    Public p1Year As Integer
+
+    Public p1Month As Integer
+
+    Public pPPAN As String
+
+    Public pName As String
+
+    Public pPRAN As String
+
+    Public pDOJ As String
+
+    Public pStatus As String
+
+    Public pRemark As String
+
+    Public pSearchName As String
+
+    Public pQuery As String
+
+    Public pRegUser As String
+
+    ''' <summary>
+    ''' This is state shared across every form. pPPAN is the input to SearchPPANWiseDetail, and
+    ''' pDOJ, pName and pPRAN are its outputs.
+    ''' </summary>
+    Public US As New PensionReg.PensionReg
+
+    Public pCopyright As String
+
+
+    Public pCopyrightall As String
+
+
+    Public pDemo As Boolean
+
+    Public pAddBillUnit As Boolean
+
+
+    Public pAddPPAN As Boolean
+
+
+    Public pDuplicateEntry As Boolean
+
+    Public SriT As New FendaRix.Fendarix
+
+    Public FinYear As String
+    Public DB As String
+
+    Public QryType As String = "SP"
+
+    Public CallFromIPASImport As Boolean = False
+
+    Public Function ExportToText(ByVal Query As String, ByVal TxtFileNamewithExt As String)
+
+        ' The query is wrapped in double quotes so the procedure receives it as one quoted
+        ' argument. The output value adds the switches "-E -o" right before the file name, with a
+        ' space on each side.
+        Using conn As New SqlClient.SqlConnection(ServerAdd)
+            Dim comd As New SqlClient.SqlCommand
+            conn.Open()
+            comd.CommandText = "spConvertTotext"
+            ' The value 4 is CommandType.StoredProcedure.
+            comd.CommandType = 4
+            comd.Connection = conn
+            comd.Parameters.Add("@QRY", SqlDbType.NVarChar).Value = """" & Query & """"
+            comd.Parameters.Add("@OUTF", SqlDbType.NVarChar).Value = " -E -o" & TxtFileNamewithExt & " "
+            comd.ExecuteNonQuery()
+            conn.Close()
+
+            ' The function only returns 0. Any connection or procedure error is raised to the
+            ' caller, not caught here.
+            ExportToText = 0
+
+        End Using
+
+    End Function
+    Public Function AddBillUnit(ByVal BillUnit As String, ByVal DDOCode As String, ByVal Dept As String)
+
+        Using conn As New SqlClient.SqlConnection(ServerAdd)
+            Dim ds As New DataSet
+            Dim adp As New SqlClient.SqlDataAdapter
+            Dim comd As SqlClient.SqlCommand
+            conn.Open()
+            comd = New SqlClient.SqlCommand("spInsertBillUnit", conn)
+            comd.CommandType = CommandType.StoredProcedure
+            comd.Parameters.Add("@Billunit", SqlDbType.Text).Value = BillUnit
+            comd.Parameters.Add("@ddo", SqlDbType.Text).Value = DDOCode
+            comd.Parameters.Add("@dept", SqlDbType.Text).Value = Dept
+            comd.ExecuteNonQuery()
+            ' This message appears only after the insert completes. A failed insert raises its
+            ' error before reaching this line.
+            MsgBox("Bill Unit Saved Successfully")
+            conn.Close()
+
+            AddBillUnit = 0
+
+        End Using
+
+    End Function
+
+    Public CallYears As Integer
+
+    Public CallMonth As Integer
+
+    Public Function ZeroSalaryList(ByVal ListGrid)
+        Try
+            Using conn As New SqlClient.SqlConnection(ServerAdd)
+                Dim ds As New DataSet
+                Dim adp As New SqlClient.SqlDataAdapter
+                Dim comd As New SqlClient.SqlCommand
+                conn.Open()
+                comd.CommandText = "spZeroSalary"
+                comd.CommandType = 4
+                comd.Connection = conn
+                ' The integer year and month are sent as text. The procedure therefore receives,
+                ' for example, "2015" and "3".
+                comd.Parameters.Add("@Year", SqlDbType.NVarChar).Value = pYear
+                comd.Parameters.Add("@Month", SqlDbType.NVarChar).Value = pMonth
+                adp.SelectCommand = comd
+                adp.Fill(ds)
+                ListGrid.DataSource = ds.Tables(0)
+                ZeroSalaryList = "Total No Of Records are " & ds.Tables(0).Rows.Count
+                conn.Close()
+            End Using
+
+        Catch ex As Exception
+
+            ' On failure the message is shown and the function returns Nothing instead of the
+            ' record count text.
+            MsgBox(ex.Message)
+
+        End Try
+    End Function
+    Public Function SearchPPANWiseDetail()
+        Try
+            Using conn As New SqlClient.SqlConnection(ServerAdd)
+                Dim ds As New DataSet
+                Dim adp As New SqlClient.SqlDataAdapter
+                Dim comd As SqlClient.SqlCommand
+                conn.Open()
+                comd = New SqlClient.SqlCommand("spPPANWiseDetail", conn)
+                comd.CommandType = CommandType.StoredProcedure
+                comd.Parameters.Add("@PPAN", SqlDbType.Text).Value = pPPAN
+                adp.SelectCommand = comd
+                adp.Fill(ds)
+
+                ' Only row 0 is read, using columns 2, 3 and 4 in that order. If the result is
+                ' empty, or a column is null, the error is caught below. In that case fields not
+                ' yet assigned keep their earlier values. For example, pDOJ may be updated while
+                ' pName and pPRAN are not.
+                pDOJ = ds.Tables(0).Rows(0).Item(2)
+
+                pName = ds.Tables(0).Rows(0).Item(3)
+                pPRAN = ds.Tables(0).Rows(0).Item(4)
+                conn.Close()
+            End Using
+            SearchPPANWiseDetail = 0
+
+        Catch ex As Exception
+
+            MsgBox(ex.Message)
+
+        End Try
+        ' The function returns 0 whether or not the lookup succeeded, so callers cannot use the
+        ' return value to detect failure.
+        SearchPPANWiseDetail = 0
+    End Function
+    Public Function AddSubscriber(ByVal PPAN As String, ByVal EmpName As String, ByVal PRAN As String)
+        Using conn As New SqlClient.SqlConnection(ServerAdd)
+            Dim ds As New DataSet
+            Dim adp As New SqlClient.SqlDataAdapter
+            Dim comd As SqlClient.SqlCommand
+            conn.Open()
+            comd = New SqlClient.SqlCommand("spInsertSubscriber", conn)
+            comd.CommandType = CommandType.StoredProcedure
+            comd.Parameters.Add("@ppan", SqlDbType.Text).Value = PPAN
+            ' The name is stored in upper case, so "ram kumar" is saved as "RAM KUMAR".
+            comd.Parameters.Add("@ename", SqlDbType.Text).Value = UCase(EmpName)
+            comd.Parameters.Add("@pran", SqlDbType.Text).Value = PRAN
+            comd.ExecuteNonQuery()
+            MsgBox("Subscriber  Saved Successfully")
+            conn.Close()
+        End Using
+        AddSubscriber = 0
+    End Function
+    Public Function BillUnitList(ByVal GDataList)
+        Using conn As New SqlClient.SqlConnection(ServerAdd)
+            Dim ds As New DataSet
+            Dim adp As New SqlClient.SqlDataAdapter
+            Dim comd As SqlClient.SqlCommand
+            conn.Open()
+            comd = New SqlClient.SqlCommand("spBillUnitList", conn)
+            comd.CommandType = CommandType.StoredProcedure
+            adp.SelectCommand = comd
+            adp.Fill(ds)
+
+            GDataList.DataSource = ds.Tables(0)
+            BillUnitList = "Total No Of Records are " & ds.Tables(0).Rows.Count
+            conn.Close()
+        End Using
+
+    End Function
+
+    Public Function BUWiseList(ByVal ListCmb As Object, ByVal BU As String)
+        Using conn As New SqlClient.SqlConnection(ServerAdd)
+            Dim ds As New DataSet
+            Dim adp As New SqlClient.SqlDataAdapter
+            Dim comd As SqlClient.SqlCommand
+            conn.Open()
+            comd = New SqlClient.SqlCommand("spBUWiseList", conn)
+            comd.CommandType = CommandType.StoredProcedure
+            comd.Parameters.Add("@bu", SqlDbType.Text).Value = BU
+            adp.SelectCommand = comd
+            adp.Fill(ds)
+
+            ListCmb.DataSource = ds.Tables(0)
+            BUWiseList = "Total No Of Records are " & ds.Tables(0).Rows.Count
+            conn.Close()
+        End Using
+
+    End Function
+    Public Function CheckMorethenOneRecord(ByVal CmbList As Object, ByVal Mnth As Integer, ByVal Yr As Integer)
+        Using conn As New SqlClient.SqlConnection(ServerAdd)
+            Dim ds As New DataSet
+            Dim adp As New SqlClient.SqlDataAdapter
+            Dim comd As SqlClient.SqlCommand
+            conn.Open()
+            comd = New SqlClient.SqlCommand("spMorethenOneRecord", conn)
+            comd.CommandType = CommandType.StoredProcedure
+            comd.Parameters.Add("@YEAR", SqlDbType.Text).Value = Yr
+            comd.Parameters.Add("@MONTH", SqlDbType.Text).Value = Mnth
+            adp.SelectCommand = comd
+            adp.Fill(ds)
+            ' The grid is rebound and the count returned only when at least one row exists. With
+            ' no rows the grid keeps its old source and the function returns Nothing.
+            If ds.Tables(0).Rows.Count >= 1 Then
+                CmbList.DataSource = ds.Tables(0)
+                CheckMorethenOneRecord = ds.Tables(0).Rows.Count
+                conn.Close()
+                Exit Function
+            End If
+            conn.Close()
+        End Using
+    End Function
+    Public Function UpdoadDatatoNSDL(ByVal cmblist)
+        Using conn As New SqlClient.SqlConnection(ServerAdd)
+            Dim ds As New DataSet
+            Dim adp As New SqlClient.SqlDataAdapter
+            Dim comd As SqlClient.SqlCommand
+            conn.Open()
+            comd = New SqlClient.SqlCommand("spUploadtoNSDLData", conn)
+            comd.CommandType = CommandType.StoredProcedure
+            ' The year and month come from the module-level pYear and pMonth, not from arguments.
+            ' They must be set before this is called.
+            comd.Parameters.Add("@YEAR", SqlDbType.Text).Value = pYear
+            comd.Parameters.Add("@MONTH", SqlDbType.Text).Value = pMonth
+            adp.SelectCommand = comd
+            adp.Fill(ds)
+            cmblist.DataSource = ds.Tables(0)
+            UpdoadDatatoNSDL = "Total No Of Records are " & ds.Tables(0).Rows.Count
+            conn.Close()
+        End Using
+    End Function
+    Public Function ExportToExcel2003(ByVal GridName As DataGridView, ByVal txtFileName As String)
+        SriT.ExportToCSV(GridName)
+        ' The function only returns 0. The export itself is done by SriT.ExportToCSV on the grid.
+        ExportToExcel2003 = 0
+    End Function
+End Module
