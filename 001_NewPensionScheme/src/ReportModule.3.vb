@@ -237,6 +237,7 @@ Partial Public Class ReportModule
         ' the outer form width. It is set once at load, so resizing does not move it.
         GroupBox1.Top = MainMenuStrip.Height
         GroupBox1.Left = Me.Width - GroupBox1.Width
+        DeskTopDisplay()
 
 
     End Sub

@@ -11,7 +11,7 @@ Public Class frmDatatouploadfornsdl
                 ' The check gets the grid to work on. Any count of 1 or more stops here, before
                 ' the monthly procedure runs, so Show Report stays hidden and the grid keeps what
                 ' the check left in it.
-                Dim r As Integer = CheckMorethenOneRecord(GListBox, p1Month, p1Year)
+                Dim r As Integer = CheckMorethenOneRecord(GListBox, pMonth, pYear)
                 TextBox1.Text = r
                 If r >= 1 Then
                     GListBox.AutoResizeColumns()
@@ -26,8 +26,8 @@ Public Class frmDatatouploadfornsdl
                 ' calls in step so the report matches the grid.
                 Dim sqlcmd As New SqlCommand("spMonthlyBalaceProc", conection)
                 sqlcmd.CommandType = CommandType.StoredProcedure
-                sqlcmd.Parameters.Add("@YEAR", SqlDbType.Text).Value = p1Year
-                sqlcmd.Parameters.Add("@MONTH", SqlDbType.Text).Value = p1Month
+                sqlcmd.Parameters.Add("@YEAR", SqlDbType.Text).Value = pYear
+                sqlcmd.Parameters.Add("@MONTH", SqlDbType.Text).Value = pMonth
                 sqlcmd.Parameters.Add("@pao", SqlDbType.Text).Value = pPAO
 
                 da.SelectCommand = sqlcmd
@@ -65,8 +65,8 @@ Public Class frmDatatouploadfornsdl
                 conection.Open()
                 Dim sqlcmd As New SqlCommand("spMonthlyBalaceProc", conection)
                 sqlcmd.CommandType = CommandType.StoredProcedure
-                sqlcmd.Parameters.Add("@YEAR", SqlDbType.Text).Value = p1Year
-                sqlcmd.Parameters.Add("@MONTH", SqlDbType.Text).Value = p1Month
+                sqlcmd.Parameters.Add("@YEAR", SqlDbType.Text).Value = pYear
+                sqlcmd.Parameters.Add("@MONTH", SqlDbType.Text).Value = pMonth
                 sqlcmd.Parameters.Add("@pao", SqlDbType.Text).Value = pPAO
 
                 da.SelectCommand = sqlcmd

@@ -1,0 +1,164 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What every test shares: the SQL Server replacement on a free port with a new database for each
+''' test, the server.txt that points the program at it, one UI thread for all forms, and a timer on
+''' that thread that answers the program's MsgBox, InputBox and file dialogs from Answers, in order.
+''' </summary>
+Public Module TestEnv
+
+    Public ReadOnly Root As String = FindRoot()
+    ''' <summary>One answer a dialog: a button's text ("Yes", "No", "OK", "Cancel"), the text an
+    ''' InputBox gets, or the path a file dialog gets. With none left a message box takes its first
+    ''' button and an InputBox or file dialog is cancelled.</summary>
+    Public ReadOnly Answers As New Queue(Of String)
+    ''' <summary>The text of every message box and InputBox prompt shown, in order.</summary>
+    Public ReadOnly Seen As New List(Of String)
+    Private Server As Process
+    Private Databases As Integer
+    Private Ui As Control
+    Private ReadOnly Answered As New HashSet(Of Form)
+
+    Private Function FindRoot() As String
+        Dim d As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(d, "NewPensionScheme.slnx"))
+            d = Path.GetDirectoryName(d.TrimEnd("/"c))
+        Loop
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' Starts the server once, then makes pPAO and DB name a new, empty database and sets the other
+    ''' start values, as the program's start does, for a registered user (pDemo stays as the licence
+    ''' check leaves it: True).
+    ''' </summary>
+    Public Sub NewDatabase()
+        If Server Is Nothing Then StartServer()
+        Databases += 1
+        Dim us As New PensionReg.PensionReg
+        us.CreateRegKey()
+        us.SetUserValue("Test User")
+        us.SetPaoValue("PAO" & Databases)
+        Global.NewPensionScheme.My.MyApplication.SetStartValues()
+        Answers.Clear()
+        Seen.Clear()
+    End Sub
+
+    Private Sub StartServer()
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+        Dim data As String = Path.Combine(Path.GetTempPath(), "nps-tests-" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(data)
+        Dim exe As String = Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "SqlServer.exe")
+        Dim schema As String = Path.Combine(Root, "001_NewPensionScheme", "src", "NewPensionScheme.sql")
+        Dim info As New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" ""{3}""", exe, port, data, schema))
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        info.WorkingDirectory = Environment.CurrentDirectory
+        Server = Process.Start(info)
+        Dim line As String = Server.StandardOutput.ReadLine()
+        If line Is Nothing OrElse Not line.Contains("listening") Then Throw New Exception("SQL Server replacement did not start: " & line)
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Server.Kill()
+        File.WriteAllLines("C:\windows\server.txt", {"127.0.0.1," & port, "sa"})
+    End Sub
+
+    ''' <summary>Runs code on the UI thread, where every form of the tests lives.</summary>
+    Public Sub RunUI(ByVal action As Action)
+        If Ui Is Nothing Then StartUiThread()
+        Dim failure As Exception = Nothing
+        Ui.Invoke(Sub()
+                      Try
+                          action()
+                      Catch ex As Exception
+                          failure = ex
+                      End Try
+                  End Sub)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>The newest open form of type T (on the UI thread), Nothing when none is open.</summary>
+    Public Function OpenForm(Of T As Form)() As T
+        Dim found As T = Nothing
+        RunUI(Sub() found = Application.OpenForms.OfType(Of T)().LastOrDefault())
+        Return found
+    End Function
+
+    ''' <summary>Closes every form the program opened.</summary>
+    Public Sub CloseForms()
+        RunUI(Sub()
+                  For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                      f.Close()
+                  Next
+              End Sub)
+    End Sub
+
+    ''' <summary>The cells of a grid's rows as text, for comparing with what a test put in.</summary>
+    Public Function GridRows(ByVal grid As DataGridView) As List(Of String())
+        Dim rows As New List(Of String())
+        RunUI(Sub()
+                  For Each r As DataGridViewRow In grid.Rows
+                      If Not r.IsNewRow Then rows.Add(r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value)).ToArray())
+                  Next
+              End Sub)
+        Return rows
+    End Function
+
+    Private Sub StartUiThread()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                Ui = New Control()
+                                Ui.CreateControl()
+                                Dim h As IntPtr = Ui.Handle
+                                Dim answerer As New System.Windows.Forms.Timer With {.Interval = 50}
+                                AddHandler answerer.Tick, AddressOf Answer
+                                answerer.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        Answered.RemoveWhere(Function(x) Not x.Visible)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse Not Answered.Add(f) Then Continue For
+            Dim buttons = f.Controls.OfType(Of Button)().ToList()
+            Dim given As String = If(Answers.Count > 0, Answers.Peek(), Nothing)
+            Dim box As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+            Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+            If f.GetType().Name = "MessageBoxForm" Then
+                Seen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                Dim b As Button = If(given Is Nothing, buttons(0), buttons.FirstOrDefault(Function(x) x.Text = given))
+                If b Is Nothing Then b = buttons(0) Else If given IsNot Nothing Then Answers.Dequeue()
+                f.DialogResult = b.DialogResult
+            ElseIf box IsNot Nothing Then
+                Seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                If given Is Nothing Then
+                    f.DialogResult = DialogResult.Cancel
+                Else
+                    box.Text = Answers.Dequeue()
+                    f.DialogResult = DialogResult.OK
+                End If
+            ElseIf name IsNot Nothing Then
+                If given Is Nothing Then
+                    buttons.First(Function(x) x.Text = "Cancel").PerformClick()
+                Else
+                    name.Text = Answers.Dequeue()
+                    buttons.First(Function(x) x.Text = "Open" OrElse x.Text = "Save").PerformClick()
+                End If
+            End If
+        Next
+    End Sub
+
+End Module
