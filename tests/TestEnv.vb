@@ -23,6 +23,7 @@ Public Module TestEnv
     Private Server As Process
     Private Databases As Integer
     Private Ui As Control
+    Private Answerer As System.Windows.Forms.Timer
     Private ReadOnly Answered As New HashSet(Of Form)
 
     Private Function FindRoot() As String
@@ -51,6 +52,7 @@ Public Module TestEnv
     End Sub
 
     Private Sub StartServer()
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs") & ":" & Environment.GetEnvironmentVariable("PATH"))
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
@@ -66,8 +68,13 @@ Public Module TestEnv
         Server = Process.Start(info)
         Dim line As String = Server.StandardOutput.ReadLine()
         If line Is Nothing OrElse Not line.Contains("listening") Then Throw New Exception("SQL Server replacement did not start: " & line)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Server.Kill()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf StopServer
+        AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf StopServer
         File.WriteAllLines("C:\windows\server.txt", {"127.0.0.1," & port, "sa"})
+    End Sub
+
+    Private Sub StopServer(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Server.HasExited Then Server.Kill()
     End Sub
 
     ''' <summary>Runs code on the UI thread, where every form of the tests lives.</summary>
@@ -117,9 +124,9 @@ Public Module TestEnv
                                 Ui = New Control()
                                 Ui.CreateControl()
                                 Dim h As IntPtr = Ui.Handle
-                                Dim answerer As New System.Windows.Forms.Timer With {.Interval = 50}
-                                AddHandler answerer.Tick, AddressOf Answer
-                                answerer.Start()
+                                Answerer = New System.Windows.Forms.Timer With {.Interval = 50}
+                                AddHandler Answerer.Tick, AddressOf Answer
+                                Answerer.Start()
                                 ready.Set()
                                 Application.Run()
                             End Sub)
@@ -130,6 +137,14 @@ Public Module TestEnv
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            AnswerDialogs()
+        Catch ex As Exception
+            Seen.Add("answering failed: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub AnswerDialogs()
         Answered.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Not Answered.Add(f) Then Continue For
@@ -141,7 +156,7 @@ Public Module TestEnv
                 Seen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 Dim b As Button = If(given Is Nothing, buttons(0), buttons.FirstOrDefault(Function(x) x.Text = given))
                 If b Is Nothing Then b = buttons(0) Else If given IsNot Nothing Then Answers.Dequeue()
-                f.DialogResult = b.DialogResult
+                f.DialogResult = CType([Enum].Parse(GetType(DialogResult), b.Text.Replace("&", "")), DialogResult)
             ElseIf box IsNot Nothing Then
                 Seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                 If given Is Nothing Then

@@ -1,0 +1,3 @@
+Public Class frmInOut
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmReturn
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmSubAmountTransfer
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmUtrInput
+
+End Class

@@ -1,0 +1,29 @@
+Public Class frmemployeelist
+
+    Private Sub frmemployeelist_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            Using conn As New SqlClient.SqlConnection(ServerAdd)
+                Dim ds As New DataSet
+                Dim adp As New SqlClient.SqlDataAdapter
+                Dim comd As SqlClient.SqlCommand
+                conn.Open()
+                comd = New SqlClient.SqlCommand("SELECT * FROM EmpDetail ORDER BY [NPS Number]", conn)
+                comd.CommandType = CommandType.Text
+                adp.SelectCommand = comd
+                adp.Fill(ds)
+                GListBox.DataSource = ds.Tables(0)
+                GListBox.AutoResizeColumns()
+                TextBox1.Text = "Total No Of Records are " & ds.Tables(0).Rows.Count
+                conn.Close()
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Cursor = Cursors.WaitCursor
+        ExporttoExcel(GListBox, Me.Text)
+        Me.Cursor = Cursors.Default
+    End Sub
+End Class
