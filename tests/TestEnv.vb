@@ -91,6 +91,34 @@ Public Module TestEnv
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ''' <summary>Runs a form's event handler, such as a menu item's Click handler, as the click
+    ''' would: for items the designer hides or disables, which a click cannot reach.</summary>
+    Public Sub RunHandler(ByVal target As Object, ByVal name As String)
+        Dim m = target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+        RunUI(Sub()
+                  Try
+                      m.Invoke(target, {target, EventArgs.Empty})
+                  Catch ex As Reflection.TargetInvocationException
+                      Throw ex.InnerException
+                  End Try
+              End Sub)
+    End Sub
+
+    ''' <summary>Runs SQL on the test's database with @p0, @p1, ... bound to values, for rows that
+    ''' no job writes and for reading back what a job wrote.</summary>
+    Public Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As DataTable
+        Using conn As New SqlClient.SqlConnection(ServerAdd())
+            Dim cmd As New SqlClient.SqlCommand(text, conn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Dim table As New DataTable
+            conn.Open()
+            table.Load(cmd.ExecuteReader())
+            Return table
+        End Using
+    End Function
+
     ''' <summary>The newest open form of type T (on the UI thread), Nothing when none is open.</summary>
     Public Function OpenForm(Of T As Form)() As T
         Dim found As T = Nothing

@@ -1,0 +1,36 @@
+''' <summary>Job 10: the report module opens with the dashboard figures (DeskTopDisplay on load).</summary>
+Public Class DashboardTests
+
+    Private Shared Function OpenReportModule() As ReportModule
+        Dim f As ReportModule = Nothing
+        pDemo = False
+        RunUI(Sub()
+                  f = New ReportModule
+                  f.Show()
+              End Sub)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub OpensWithTheLastMonthsInputAmountCountAndWords()
+        TestEnv.NewDatabase()
+        Sql("insert into NPS (PYear, PMonth, NpsNumber, amt, PAO) values (2024, 5, '1000000000000001', 1000, @p0), (2024, 5, '1000000000000002', 2000, @p0), (2024, 4, '1000000000000001', 500, @p0)", pPAO)
+        Dim f = OpenReportModule()
+        Assert.Equal("Input Amount For May-2024", f.Label1.Text)
+        Assert.Equal("₹ 6,000.00 (2)", f.Label3.Text)
+        Assert.Equal("₹ Six Thousand Rupees Only", f.Label8.Text)
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub OnAnEmptyDatabaseTheFiguresKeepTheirZeros()
+        TestEnv.NewDatabase()
+        Dim f = OpenReportModule()
+        Assert.Equal("Input Amount For Month ", f.Label1.Text)
+        Assert.Equal("0", f.Label3.Text)
+        Assert.Equal("0", f.Label36.Text)
+        Assert.Empty(Seen)
+        CloseForms()
+    End Sub
+
+End Class
