@@ -195,10 +195,13 @@ Public Module TestEnv
                 End If
             ElseIf name IsNot Nothing Then
                 If given Is Nothing Then
-                    buttons.First(Function(x) x.Text = "Cancel").PerformClick()
+                    Dim cancel As Button = buttons.First(Function(x) x.Text = "Cancel")
+                    f.BeginInvoke(New Action(AddressOf cancel.PerformClick))
                 Else
                     name.Text = Answers.Dequeue()
-                    buttons.First(Function(x) x.Text = "Open" OrElse x.Text = "Save").PerformClick()
+                    ' Posted, so that a question the dialog asks in its turn (overwrite?) is answered too.
+                    Dim ok As Button = buttons.First(Function(x) x.Text = "Open" OrElse x.Text = "Save")
+                    f.BeginInvoke(New Action(AddressOf ok.PerformClick))
                 End If
             End If
         Next
