@@ -147,6 +147,8 @@ Public Module TestEnv
     End Function
 
     Private Sub StartUiThread()
+        ' Mono's file dialog falls back to the Desktop folder and asks about it when it is missing.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop, Environment.SpecialFolderOption.DoNotVerify))
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 Ui = New Control()
