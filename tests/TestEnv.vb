@@ -174,19 +174,40 @@ Public Module TestEnv
         End Try
     End Sub
 
+    ''' <summary>A dialog that hides may show again (a FileDialog keeps its form), and is then
+    ''' answered again even when no tick fell in between.</summary>
+    Private Sub Forget(ByVal sender As Object, ByVal e As EventArgs)
+        If Not CType(sender, Form).Visible Then Answered.Remove(CType(sender, Form))
+    End Sub
+
     Private Sub AnswerDialogs()
         Answered.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Not Answered.Add(f) Then Continue For
+            RemoveHandler f.VisibleChanged, AddressOf Forget
+            AddHandler f.VisibleChanged, AddressOf Forget
             Dim buttons = f.Controls.OfType(Of Button)().ToList()
             Dim given As String = If(Answers.Count > 0, Answers.Peek(), Nothing)
             Dim box As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
             Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
             If f.GetType().Name = "MessageBoxForm" Then
                 Seen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                ' "OK@1000" takes OK after a second, as a user reading the message would.
+                Dim wait As Integer = If(given IsNot Nothing AndAlso given.Contains("@"), CInt(given.Split("@"c)(1)), 0)
+                If wait > 0 Then given = given.Split("@"c)(0)
                 Dim b As Button = If(given Is Nothing, buttons(0), buttons.FirstOrDefault(Function(x) x.Text = given))
                 If b Is Nothing Then b = buttons(0) Else If given IsNot Nothing Then Answers.Dequeue()
-                f.DialogResult = CType([Enum].Parse(GetType(DialogResult), b.Text.Replace("&", "")), DialogResult)
+                Dim result = CType([Enum].Parse(GetType(DialogResult), b.Text.Replace("&", "")), DialogResult)
+                If wait = 0 Then
+                    f.DialogResult = result
+                Else
+                    Dim later As New System.Windows.Forms.Timer With {.Interval = wait}
+                    AddHandler later.Tick, Sub()
+                                               later.Stop()
+                                               f.DialogResult = result
+                                           End Sub
+                    later.Start()
+                End If
             ElseIf box IsNot Nothing Then
                 Seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                 If given Is Nothing Then
