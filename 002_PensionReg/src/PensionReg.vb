@@ -28,9 +28,9 @@ Public Class PensionReg
 
     Public Function SetSrNo(ByVal kc As String) As String
 
-        ' Registry value names are case-insensitive, so "SrNo" here is the same value GetSrNumber
-        ' reads as "Srno".
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DemoVendor", "SrNo", kc)
+        ' Written under the name GetSrNumber reads: Mono's registry, unlike Windows', tells value
+        ' names apart by case.
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DemoVendor", "Srno", kc)
         Return 0
 
     End Function
