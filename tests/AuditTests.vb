@@ -5,16 +5,6 @@ Public Class AuditTests
 
     Private Const P1 As String = "1000000000000001", P2 As String = "1000000000000002", P3 As String = "1000000000000003"
 
-    Private Shared Function OpenReportModule() As ReportModule
-        Dim f As ReportModule = Nothing
-        pDemo = False
-        RunUI(Sub()
-                  f = New ReportModule
-                  f.Show()
-              End Sub)
-        Return f
-    End Function
-
     ''' <summary>A subscriber through Local Data Entry's own call (spInsertSubscriber).</summary>
     Private Shared Sub AddEmployee(ByVal ppan As String, ByVal name As String, ByVal pran As String)
         RunUI(Sub() AddSubscriber(ppan, name, pran))

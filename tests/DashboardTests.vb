@@ -1,16 +1,6 @@
 ''' <summary>Job 10: the report module opens with the dashboard figures (DeskTopDisplay on load).</summary>
 Public Class DashboardTests
 
-    Private Shared Function OpenReportModule() As ReportModule
-        Dim f As ReportModule = Nothing
-        pDemo = False
-        RunUI(Sub()
-                  f = New ReportModule
-                  f.Show()
-              End Sub)
-        Return f
-    End Function
-
     <Fact>
     Public Sub OpensWithTheLastMonthsInputAmountCountAndWords()
         TestEnv.NewDatabase()

@@ -8,16 +8,6 @@ Public Class ReportsAndUtilitiesTests
     Private Const PPAN1 As String = "1000000000000001"
     Private Const PPAN2 As String = "2000000000000002"
 
-    Private Shared Function OpenReportModule() As ReportModule
-        Dim f As ReportModule = Nothing
-        pDemo = False
-        RunUI(Sub()
-                  f = New ReportModule
-                  f.Show()
-              End Sub)
-        Return f
-    End Function
-
     ''' <summary>Two subscribers through the program's own AddSubscriber: PPAN1 with a PRAN,
     ''' PPAN2 without.</summary>
     Private Shared Sub AddTwoSubscribers()

@@ -7,16 +7,6 @@ Public Class SpecialReportsTests
     Private Const A As String = "2000000000000001", B As String = "2000000000000002", C As String = "2000000000000003"
     Private Const D As String = "2000000000000004", E As String = "2000000000000005"
 
-    Private Shared Function OpenReportModule() As ReportModule
-        Dim f As ReportModule = Nothing
-        pDemo = False
-        RunUI(Sub()
-                  f = New ReportModule
-                  f.Show()
-              End Sub)
-        Return f
-    End Function
-
     ''' <summary>Runs a Special Reports item's handler with answers for its InputBoxes, and returns
     ''' the rows of the frmGrid it opened (then closed).</summary>
     Private Shared Function Report(ByVal rm As ReportModule, ByVal handler As String, ByVal ParamArray answers() As String) As List(Of String())

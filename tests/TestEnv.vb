@@ -119,6 +119,17 @@ Public Module TestEnv
         End Using
     End Function
 
+    ''' <summary>Opens the report module, as the full version (pDemo False).</summary>
+    Public Function OpenReportModule() As ReportModule
+        Dim f As ReportModule = Nothing
+        pDemo = False
+        RunUI(Sub()
+                  f = New ReportModule
+                  f.Show()
+              End Sub)
+        Return f
+    End Function
+
     ''' <summary>The newest open form of type T (on the UI thread), Nothing when none is open.</summary>
     Public Function OpenForm(Of T As Form)() As T
         Dim found As T = Nothing

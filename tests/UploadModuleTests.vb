@@ -116,12 +116,7 @@ Public Class UploadModuleTests
         Assert.Equal({"2999999999999999", "", "", ""}, {l.TextBox2.Text, l.TextBox3.Text, l.TextBox5.Text, l.TextBox4.Text})
         Assert.Empty(GridRows(l.GListBox))
 
-        Dim r As ReportModule = Nothing
-        pDemo = False
-        RunUI(Sub()
-                  r = New ReportModule
-                  r.Show()
-              End Sub)
+        Dim r As ReportModule = OpenReportModule()
         RunHandler(r, "SearchToolStripMenuItem_Click")
         Assert.NotSame(s, OpenForm(Of frmSearchSummery)())
         CloseForms()
