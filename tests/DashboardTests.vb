@@ -6,6 +6,7 @@ Public Class DashboardTests
         TestEnv.NewDatabase()
         Sql("insert into NPS (PYear, PMonth, NpsNumber, amt, PAO) values (2024, 5, '1000000000000001', 1000, @p0), (2024, 5, '1000000000000002', 2000, @p0), (2024, 4, '1000000000000001', 500, @p0)", pPAO)
         Dim f = OpenReportModule()
+        Assert.True(f.GroupBox1.Visible)
         Assert.Equal("Input Amount For May-2024", f.Label1.Text)
         Assert.Equal("₹ 6,000.00 (2)", f.Label3.Text)
         Assert.Equal("₹ Six Thousand Rupees Only", f.Label8.Text)

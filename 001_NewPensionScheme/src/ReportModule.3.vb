@@ -238,6 +238,7 @@ Partial Public Class ReportModule
         GroupBox1.Top = MainMenuStrip.Height
         GroupBox1.Left = Me.Width - GroupBox1.Width
         DeskTopDisplay()
+        GroupBox1.Visible = True
 
 
     End Sub
