@@ -40,7 +40,7 @@ Public Class AuditTests
         Return "EC-` " & ec & Space(10) & "GC-` " & gc & Space(10) & "TOTAL ` " & (ec + gc)
     End Function
 
-    ''' <summary>Job 11 (and 36): List of All Employee shows every EmpDetail row with its count, and exports them.</summary>
+    ''' <summary>Job 11 (and 36): List of All Employee shows every EmpDetail row with its count, and exports them (to a chosen file, then under the offered name).</summary>
     <Fact>
     Public Sub ListOfAllEmployeeShowsEverySubscriberWithTheCountAndExportsThem()
         TestEnv.NewDatabase()
@@ -63,11 +63,19 @@ Public Class AuditTests
         Assert.Equal(3, lines.Length)
         Assert.StartsWith("Emp_Name" & vbTab & "NPS Number" & vbTab & "PRAN", lines(0))
         Assert.StartsWith("RAM KUMAR" & vbTab & P1 & vbTab & "110000000001", lines(1))
+        ' Saved again under the name the dialog offers, in the folder where Mono's dialog opens (its LastFolder).
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", Path.GetTempPath()})
+        Dim offered As String = Path.Combine(Path.GetTempPath(), pPAO & " List of All Employee Export " & Format(Now, "dd-MM-yyyy") & ".xls")
+        Answers.Enqueue("")
+        RunUI(Sub() f.Button1.PerformClick())
+        Assert.Equal("Data Saved", Seen.Last())
+        Assert.Equal(lines, IO.File.ReadAllLines(offered))
+        IO.File.Delete(offered)
         IO.File.Delete(file)
         CloseForms()
     End Sub
 
-    ''' <summary>Job 12: Bill Unit Wise Employees List lists the bill units and, for the one picked, its employees once each with their PRAN.</summary>
+    ''' <summary>Job 12: Bill Unit Wise Employees List lists the bill units and, for the first on opening and then the one picked, its employees once each with their PRAN.</summary>
     <Fact>
     Public Sub BillUnitWiseListShowsTheEmployeesOfThePickedBillUnit()
         TestEnv.NewDatabase()
@@ -82,6 +90,9 @@ Public Class AuditTests
         Dim m = OpenReportModule()
         RunUI(Sub() m.BillUnitWiseListToolStripMenuItem.PerformClick())
         Dim f = OpenForm(Of frmBillUnitWiseList)()
+        Assert.Equal("101", f.ComboBox1.Text)
+        Assert.Equal({P1, "RAM KUMAR", "", "101"}, GridRows(f.GListBox).Single())
+        Assert.Equal("Total No Of Records are 1", f.TextBox1.Text)
         RunUI(Sub() f.ComboBox1.SelectedIndex = 1)
         Assert.Equal("102", f.ComboBox1.Text)
         Dim rows = GridRows(f.GListBox)
@@ -427,7 +438,7 @@ Public Class AuditTests
         CloseForms()
     End Sub
 
-    ''' <summary>Job 25 (and 36): Employees Detail at a Glance lists the PPANs; the one picked shows its input and
+    ''' <summary>Job 25 (and 36): Employees Detail at a Glance lists the PPANs; the first on opening, then the one picked, shows its input and
     ''' uploaded rows with EC/GC totals; its remark is saved and it is marked audited only after Yes; its rows export.</summary>
     <Fact>
     Public Sub EmployeesAtAGlanceShowsThePickedPpanAndSavesRemarkAndAudit()
@@ -442,6 +453,15 @@ Public Class AuditTests
         RunUI(Sub() m.EmployeesDetailAtAGlanceToolStripMenuItem.PerformClick())
         Dim f = OpenForm(Of frmEmployeeAtGlance)()
         Assert.Equal("All Employees Detail", f.Text)
+        RunUI(Sub()
+                  f.GListBox.Refresh()
+                  f.DataGridView4.Refresh()
+              End Sub)
+        Assert.Equal(P1, f.ComboBox1.Text)
+        Assert.Equal({"2024|5|999"}, GridRows(f.GListBox).Select(Function(r) r(0) & "|" & r(1) & "|" & r(7)))
+        Assert.Equal("Total 1 Rows Found", f.Label5.Text)
+        Assert.Equal(Totals(999, 999), f.Label11.Text)
+        Assert.Equal("Total 0 Rows Found", f.Label15.Text)
         RunUI(Sub()
                   f.ComboBox1.SelectedIndex = 1
                   f.GListBox.Refresh()

@@ -5,11 +5,13 @@ Public Class DashboardTests
     Public Sub OpensWithTheLastMonthsInputAmountCountAndWords()
         TestEnv.NewDatabase()
         Sql("insert into NPS (PYear, PMonth, NpsNumber, amt, PAO) values (2024, 5, '1000000000000001', 1000, @p0), (2024, 5, '1000000000000002', 2000, @p0), (2024, 4, '1000000000000001', 500, @p0)", pPAO)
+        Sql("insert into EmpDetail (Emp_Name, [NPS Number]) values ('A', '1000000000000001'), ('B', '1000000000000002'), ('C', '1000000000000003')")
         Dim f = OpenReportModule()
         Assert.True(f.GroupBox1.Visible)
         Assert.Equal("Input Amount For May-2024", f.Label1.Text)
         Assert.Equal("₹ 6,000.00 (2)", f.Label3.Text)
         Assert.Equal("₹ Six Thousand Rupees Only", f.Label8.Text)
+        Assert.Equal("3", f.Label19.Text)
         CloseForms()
     End Sub
 

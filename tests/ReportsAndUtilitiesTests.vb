@@ -122,15 +122,19 @@ Public Class ReportsAndUtilitiesTests
         CloseForms()
     End Sub
 
-    ''' <summary>Job 29: Update PRAN (Update > Update PRAN opens frmUpdateBillUnit): pick a PPAN,
+    ''' <summary>Job 29: Update PRAN (Update > Update PRAN opens frmUpdateBillUnit): the first PPAN's
+    ''' name and PRAN on opening; pick a PPAN that the EDP import added (no PRAN),
     ''' Change PRAN, Save: not 12 digits and a PRAN held by another are refused, an empty PRAN is
     ''' saved only after Yes, Cancel leaves the edit.</summary>
     <Fact>
     Public Sub UpdatePranSavesTwelveDigitsRefusingOthersAndEmptyOnlyAfterConfirming()
         TestEnv.NewDatabase()
-        AddTwoSubscribers()
+        RunUI(Sub() AddSubscriber(PPAN1, "Ram Kumar", "110000000001"))
+        ' PPAN2 as the EDP import adds it: EmpDetail's PRAN left out.
+        Sql("insert into EmpDetail (Emp_Name, [NPS Number]) values ('SHYAM LAL', @p0)", PPAN2)
         Dim rm = OpenReportModule()
         Dim f = CType(Opened(Sub() rm.UpdatePRANToolStripMenuItem.PerformClick()), frmUpdateBillUnit)
+        Assert.Equal({"RAM KUMAR", "110000000001"}, {f.TextBox1.Text, f.TextBox2.Text})
         Dim pran = Function() CStr(Sql("select PRAN from EmpDetail where [NPS Number] = @p0", PPAN2).Rows(0)(0))
         Dim save = Sub(text As String)
                        RunUI(Sub()
@@ -140,7 +144,7 @@ Public Class ReportsAndUtilitiesTests
                              End Sub)
                    End Sub
         RunUI(Sub() f.ComboBox1.SelectedIndex = 1)
-        Assert.Equal("SHYAM LAL", f.TextBox1.Text)
+        Assert.Equal({"SHYAM LAL", ""}, {f.TextBox1.Text, f.TextBox2.Text})
 
         save("12345")
         Assert.Equal("Check PRAN Number ", Seen.Last())

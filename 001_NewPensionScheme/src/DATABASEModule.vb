@@ -82,7 +82,7 @@ Module DATABASEModule
         Dim save As New SaveFileDialog
         save.Filter = "Excel Workbook|*.xls|Excel Workbook 2011|*.xlsx"
         save.Title = "Save Excel File"
-        save.FileName = pPAO & " " & fileName & " Export " & Now.ToShortDateString & ".xls"
+        save.FileName = pPAO & " " & fileName & " Export " & Format(Now, "dd-MM-yyyy") & ".xls"
         save.ShowDialog()
         save.InitialDirectory = "C:/"
         Dim reader As System.IO.FileStream

@@ -30,7 +30,7 @@ CREATE TABLE uploaddata (PYear int, PMonth int, DDO nvarchar(20), NpsNumber nvar
   Emp_Name nvarchar(100), SCB int, GCB int, status nvarchar(5), Remarks nvarchar(200), UADATEDATE datetime,
   PAO nvarchar(20));
 
-CREATE TABLE EmpDetail (Emp_Name nvarchar(100), [NPS Number] nvarchar(50), PRAN nvarchar(20), Cur_Stat nvarchar(5),
+CREATE TABLE EmpDetail (Emp_Name nvarchar(100), [NPS Number] nvarchar(50), PRAN nvarchar(20) DEFAULT N'', Cur_Stat nvarchar(5),
   Remark nvarchar(200), updt datetime, PAO nvarchar(20));
 
 CREATE TABLE allEMPDETAIL (emp_name nvarchar(100), [NPS Number] nvarchar(50), PRAN nvarchar(20), DOJ nvarchar(20),

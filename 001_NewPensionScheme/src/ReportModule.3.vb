@@ -386,6 +386,21 @@ Partial Public Class ReportModule
         End Using
     End Sub
     Private Sub TotalSubsciber()
+        Using MyCon As New SqlConnection(ServerAdd())
+            Dim DS As New DataSet
+            Dim Da As New SqlDataAdapter
+            MyCon.Open()
+            ' Every employee held in EmpDetail, of any PAO: the EDP import adds them without one.
+            Dim strQuery As String = "SELECT     COUNT(*) AS Count FROM EmpDetail"
+            Dim Cmd As New SqlClient.SqlCommand(strQuery, MyCon)
+            Cmd.CommandType = CommandType.Text
+            Da.SelectCommand = Cmd
+            Da.Fill(DS)
+            If DS.Tables(0).Rows.Count > 0 Then
+                Me.Label19.Text = Format(DS.Tables(0).Rows(0).Item("Count"), "#,##")
+            End If
+            MyCon.Close()
+        End Using
     End Sub
     Private Sub TotalReserveData()
         Using MyCon As New SqlConnection(ServerAdd())

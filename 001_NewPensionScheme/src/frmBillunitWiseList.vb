@@ -1,8 +1,8 @@
 Public Class frmBillUnitWiseList
 
     Private Sub frmBillUnitWiseList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        BillUnitList(ComboBox1)
         ComboBox1.DisplayMember = "BillUnit"
+        BillUnitList(ComboBox1)
     End Sub
 
     Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress

@@ -22,10 +22,8 @@ Public Class frmEmployeeAtGlance
                     cmd.CommandType = CommandType.StoredProcedure
                     da.SelectCommand = cmd
                     da.Fill(ds)
-                    ' The selection changes as soon as DataSource is set, which is before
-                    ' DisplayMember is assigned on the next line.
-                    ComboBox1.DataSource = ds.Tables(0)
                     ComboBox1.DisplayMember = "NPS Number"
+                    ComboBox1.DataSource = ds.Tables(0)
                     con.Close()
                 End Using
                 ComboBox1.Enabled = True

@@ -11,8 +11,8 @@ Public Class frmUpdateBillUnit
             mcmd.CommandType = CommandType.Text
             mda.SelectCommand = mcmd
             mda.Fill(ds)
-            ComboBox1.DataSource = ds.Tables(0)
             ComboBox1.DisplayMember = "NPS Number"
+            ComboBox1.DataSource = ds.Tables(0)
         End Using
 
     End Sub
