@@ -63,8 +63,7 @@ Public Class AuditTests
         Assert.Equal(3, lines.Length)
         Assert.StartsWith("Emp_Name" & vbTab & "NPS Number" & vbTab & "PRAN", lines(0))
         Assert.StartsWith("RAM KUMAR" & vbTab & P1 & vbTab & "110000000001", lines(1))
-        ' Saved again under the name the dialog offers, in the folder where Mono's dialog opens (its LastFolder).
-        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", Path.GetTempPath()})
+        ' Saved again under the name the dialog offers.
         Dim offered As String = Path.Combine(Path.GetTempPath(), pPAO & " List of All Employee Export " & Format(Now, "dd-MM-yyyy") & ".xls")
         Answers.Enqueue("")
         RunUI(Sub() f.Button1.PerformClick())

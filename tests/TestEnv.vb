@@ -15,7 +15,7 @@ Public Module TestEnv
 
     Public ReadOnly Root As String = FindRoot()
     ''' <summary>One answer a dialog: a button's text ("Yes", "No", "OK", "Cancel"), the text an
-    ''' InputBox gets, or the path a file dialog gets ("" keeps the offered name). With none left a message box takes its first
+    ''' InputBox gets, or the path a file dialog gets ("" keeps the offered name, in the temp folder). With none left a message box takes its first
     ''' button and an InputBox or file dialog is cancelled.</summary>
     Public ReadOnly Answers As New Queue(Of String)
     ''' <summary>The text of every message box and InputBox prompt shown, in order.</summary>
@@ -232,9 +232,9 @@ Public Module TestEnv
                     Dim cancel As Button = buttons.First(Function(x) x.Text = "Cancel")
                     f.BeginInvoke(New Action(AddressOf cancel.PerformClick))
                 Else
-                    ' An empty answer keeps the name the dialog offers.
+                    ' An empty answer keeps the name the dialog offers, in the temp folder.
                     Dim typed As String = Answers.Dequeue()
-                    If typed <> "" Then name.Text = typed
+                    name.Text = If(typed = "", Path.Combine(Path.GetTempPath(), name.Text), typed)
                     ' Posted, so that a question the dialog asks in its turn (overwrite?) is answered too.
                     Dim ok As Button = buttons.First(Function(x) x.Text = "Open" OrElse x.Text = "Save")
                     f.BeginInvoke(New Action(AddressOf ok.PerformClick))
