@@ -357,6 +357,11 @@ Public Class AuditTests
         Assert.Single(rows)
         Assert.Equal({P1, "RAM KUMAR", "110000000001", "110000000009", "101"}, rows(0))
         Assert.True(f.Button2.Visible)
+        ' A double-click opens the row's ledger with its own joining date, not one opened before.
+        Sql("insert into allEMPDETAIL ([NPS Number], DOJ) values (@p0, '01-04-2010')", P1)
+        pDOJ = "31-12-1999"
+        DoubleClickRow(f.GListBox, 0)
+        Assert.Equal("01-04-2010", OpenForm(Of frmPPANWiseLedger)().TextBox4.Text)
 
         Answers.Enqueue("Yes")
         RunUI(Sub() f.Button2.PerformClick())

@@ -208,14 +208,20 @@ Public Class ReportsAndUtilitiesTests
         Dim zip As String = Path.Combine(Environment.CurrentDirectory, "d:\back.zip")
         File.Delete(zip)
         Dim rm = OpenReportModule()
-        Answers.Enqueue("OK@1000")
+        ' The archive is complete when the message shows, even from a slow zip.exe and however
+        ' soon the message is answered.
+        Dim slow As String = Path.Combine(Path.GetTempPath(), "slow-zip-" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(slow)
+        File.WriteAllText(Path.Combine(slow, "zip.exe"), "#!/bin/sh" & vbLf & "sleep 1" & vbLf & "exec zip ""$@""" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(slow, "zip.exe") & """").WaitForExit()
+        Dim path0 As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", slow & ":" & path0)
+        Answers.Enqueue("OK")
         RunUI(Sub() rm.ExportAllDataToolStripMenuItem.PerformClick())
+        Environment.SetEnvironmentVariable("PATH", path0)
+        Directory.Delete(slow, True)
         Assert.Equal("File is Ready on D:\back.zip", Seen.Last())
         Assert.False(Directory.Exists("D:\srinpsbackup"))
-        Dim waited = Stopwatch.StartNew()
-        Do Until File.Exists(zip) OrElse waited.ElapsedMilliseconds > 10000
-            Threading.Thread.Sleep(100)
-        Loop
         Dim list = Unzip("-l", zip)
         For Each name In {"allemp.txt", "bu.txt", "Empdt.txt", "nps.txt", "updateprn.txt", "upldnps.txt", "upldnsdl.txt", "utr.txt", "tables.txt"}
             Assert.Contains(name, list)

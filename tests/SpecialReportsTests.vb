@@ -174,7 +174,7 @@ Public Class SpecialReportsTests
 
     ''' <summary>Job 36 (and job 35's Export button on frmGrid): Export to Excel writes the grid's
     ''' headers, then its rows, to the file chosen in the Save dialog and says "Data Saved"; an
-    ''' empty grid exports nothing.</summary>
+    ''' empty grid and a cancelled dialog export nothing.</summary>
     <Fact>
     Public Sub ExportToExcelWritesHeadersThenRowsToTheChosenFile()
         TestEnv.NewDatabase()
@@ -194,14 +194,18 @@ Public Class SpecialReportsTests
         Assert.Equal("Data Saved", Seen.Last())
         Assert.Equal("PYear|PMonth|BillUnit|NpsNumber|EmpName|SCB|GCB|Status|remarks" & vbLf & "2024|3|B9|2000000000000009|MOHAN|50|50|Regular|late" & vbLf,
                      IO.File.ReadAllText(file).Replace(vbTab, "|"), ignoreCase:=True)
+        Dim shown As Integer = Seen.Count
+        RunUI(Sub() g.Button1.PerformClick())
+        Assert.Equal(shown, Seen.Count)
+        Assert.False(IO.File.Exists(pPAO & " " & g.Text & " Export " & Format(Now, "dd-MM-yyyy") & ".xls"))
         CloseForms()
         IO.File.Delete(file)
     End Sub
 
     ''' <summary>Job 36: selected cells summed (SumofDataGridCell): each cell's leading number
-    ''' (Val) is added, text adds nothing, and a fraction makes the whole sum 0.</summary>
+    ''' (Val) is added, fractions too, and text adds nothing.</summary>
     <Fact>
-    Public Sub SelectedCellsAreSummedByTheirLeadingWholeNumbers()
+    Public Sub SelectedCellsAreSummedByTheirLeadingNumbers()
         TestEnv.NewDatabase()
         Sql("insert into NPS (PYear, PMonth, BillUnit, NpsNumber, amt, status, EmpName, Remarks) values " &
             "(2024, 5, 'B1', @p0, 1000, '0', 'RAM', '3abc'), (2024, 5, 'B1', @p1, 250, '0', 'SHYAM', '7.5 days')", A, B)
@@ -221,7 +225,7 @@ Public Class SpecialReportsTests
         Assert.Equal("1,003.00", f.Label3.Text)
         RunUI(Sub() f.GListBox(12, 1).Selected = True)
         RunHandler(f, "GListBox_SelectionChanged")
-        Assert.Equal("0.00", f.Label3.Text)
+        Assert.Equal("1,010.50", f.Label3.Text)
         CloseForms()
     End Sub
 

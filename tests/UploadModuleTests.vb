@@ -255,6 +255,7 @@ Public Class UploadModuleTests
         Assert.Equal("1", m.TextBox1.Text)
         Assert.Equal({"2024", "4", "2000000000000001", "0", "2"}, GridRows(m.GListBox).Single())
         Assert.False(m.Button2.Visible)
+        Assert.False(m.Button3.Visible)
         CloseForms()
     End Sub
 
@@ -314,7 +315,8 @@ Public Class UploadModuleTests
 
     ''' <summary>Job 8, the other layouts and error paths: 71 characters (name 26, no arrear or npa),
     ''' 81 characters (arrear and npa at 71 and 76), January to March in the year before's finance
-    ''' year; a cancelled choice and a line of another length save nothing.</summary>
+    ''' year; a cancelled choice, an empty file and a line of another length save nothing; a bad
+    ''' amount on a later line saves none of the file, so the corrected file imports in full.</summary>
     <Fact>
     Public Sub EdpImportReads71And81CharacterLayoutsAndRefusesOthers()
         TestEnv.NewDatabase()
@@ -335,6 +337,19 @@ Public Class UploadModuleTests
         ImportEdp(f, "jun.c", "202406101RAM")
         Assert.Equal("data Lenth is unknown", Seen.Last())
         Assert.Equal(2, Sql("select * from NPS").Rows.Count)
+        Dim shown As Integer = Seen.Count
+        Answers.Enqueue(WriteFile("jun.d", ""))
+        RunHandler(f, "UplodingFromEDPToolStripMenuItem_Click")
+        Assert.Equal(shown + 1, Seen.Count)
+
+        Dim good = Edp("202407", "201", "RAVI", 26, "2000000000000007", "25000", "", "1200", "1800")
+        ImportEdp(f, "jul.e", good, Edp("202407", "201", "GOPAL", 26, "2000000000000008", "25000", "", "12a00", "1800"))
+        Assert.Equal(shown + 2, Seen.Count)
+        Assert.Equal(0, Sql("select * from NPS where PMonth = 7").Rows.Count)
+        Assert.Equal(0, Sql("select * from EmpDetail where [NPS Number] = '2000000000000007'").Rows.Count)
+        ImportEdp(f, "jul.e", good, Edp("202407", "201", "GOPAL", 26, "2000000000000008", "25000", "", "1200", "1800"))
+        Assert.Equal({"0 Records Saved", "2 new Employees Added"}, Seen.Skip(shown + 2))
+        Assert.Equal(2, Sql("select * from NPS where PMonth = 7").Rows.Count)
         CloseForms()
     End Sub
 
@@ -379,8 +394,9 @@ Public Class UploadModuleTests
         CloseForms()
     End Sub
 
-    ''' <summary>Job 9, its branches: No to the question saves nothing; for the PAOs 2006616,
-    ''' 2006631 and 2006686 only the rows of bill units in BillUnit reach NPS.</summary>
+    ''' <summary>Job 9, its branches: No to the question saves nothing; a step that fails saves
+    ''' nothing of the month either, so it can be imported again; for the PAOs 2006616, 2006631 and
+    ''' 2006686 only the rows of bill units in BillUnit reach NPS.</summary>
     <Fact>
     Public Sub IpasImportSavesNothingOnNoAndForListedPaosOnlyKnownBillUnits()
         TestEnv.NewDatabase()
@@ -390,6 +406,13 @@ Public Class UploadModuleTests
                              "999|E2|SITA|2000000000000002|DDO9||15000|800|1600|0|||||||" & vbLf)
         ImportIpas(f, New Date(2024, 6, 1), file, "No")
         Assert.Equal(0, Sql("select * from NpsReport").Rows.Count)
+        ' EmpDetail missing makes the step after the NpsReport and NPS inserts fail.
+        Sql("drop table EmpDetail")
+        ImportIpas(f, New Date(2024, 6, 1), file, "Yes")
+        Assert.NotEqual("Data Uploaded", Seen.Last())
+        Assert.Equal(0, Sql("select * from NpsReport").Rows.Count)
+        Assert.Equal(0, Sql("select * from NPS").Rows.Count)
+        Sql("create table EmpDetail (Emp_Name nvarchar(100), [NPS Number] nvarchar(50), PRAN nvarchar(20), Cur_Stat nvarchar(5), Remark nvarchar(200), updt datetime, PAO nvarchar(20))")
 
         RunUI(Sub() AddBillUnit("101", "DDO1", "Works"))
         pPAO = "2006616"

@@ -83,7 +83,11 @@ Module DATABASEModule
         save.Filter = "Excel Workbook|*.xls|Excel Workbook 2011|*.xlsx"
         save.Title = "Save Excel File"
         save.FileName = pPAO & " " & fileName & " Export " & Format(Now, "dd-MM-yyyy") & ".xls"
-        save.ShowDialog()
+        ' A cancelled dialog saves nothing, and Excel is quit as after a save.
+        If save.ShowDialog() <> DialogResult.OK Then
+            xl.Quit()
+            Return
+        End If
         save.InitialDirectory = "C:/"
         Dim reader As System.IO.FileStream
 
@@ -96,8 +100,8 @@ Module DATABASEModule
         Dim strFileName As String = save.FileName
 
         Dim blnFileOpen As Boolean = False
-        ' If the chosen file cannot be opened for writing, the export stops here without saving or
-        ' showing a message.
+        ' If the chosen file cannot be opened for writing, the export stops here with the reason,
+        ' without saving.
         Try
 
             Dim fileTemp As System.IO.FileStream
@@ -106,6 +110,8 @@ Module DATABASEModule
 
         Catch ex As Exception
 
+            MsgBox(ex.Message)
+            xl.Quit()
             blnFileOpen = False
             Return
         End Try
@@ -115,8 +121,10 @@ Module DATABASEModule
             System.IO.File.Delete(strFileName)
 
         End If
-        xlBook.SaveAs(strFileName)
+        ' The file format follows the chosen extension: .xlsx as a workbook, else Excel 97-2003.
+        xlBook.SaveAs(strFileName, If(LCase(System.IO.Path.GetExtension(strFileName)) = ".xlsx", Microsoft.Office.Interop.Excel.XlFileFormat.xlOpenXMLWorkbook, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8))
         xlBook.Close()
+        xl.Quit()
 
         MsgBox("Data Saved")
     End Sub
@@ -150,10 +158,12 @@ Module DATABASEModule
                 Dim da As New SqlDataAdapter
                 cn.Open()
                 Dim dbName As String = Replace(publicVariables.pPAO, "]", "]]")
-                ' Recovery is switched to simple so the log can be shrunk, then set back to full.
+                ' The batch first switches to the database, as the first batch does, so the shrinks
+                ' and index rebuilds act on it. Recovery is switched to simple so the log can be
+                ' shrunk, then set back to full.
                 ' The log's logical name is taken to be the database name plus "_log". File 1 is
                 ' shrunk with truncateonly, which releases only free space at the end of the file.
-                Dim cmdQuery As String = "alter database [" & dbName & "] set recovery simple; dbcc shrinkfile ([" & dbName & "_log], 1);" _
+                Dim cmdQuery As String = "use [" & dbName & "];alter database [" & dbName & "] set recovery simple; dbcc shrinkfile ([" & dbName & "_log], 1);" _
                 & "alter database [" & dbName & "] set recovery full;select file_id, name from sys.database_files;dbcc shrinkfile (1, truncateonly);" & IndexQuery
 
                 Dim Sqcmd As New SqlCommand(cmdQuery, cn)
@@ -209,15 +219,15 @@ Module DATABASEModule
 
     Public Function SumofDataGridCell(ByRef DataGridView1 As Object) As String
         Dim lastItemId As Integer
-        Dim total As Integer = 0
+        Dim total As Decimal = 0
         Dim Strtotal As String
         Try
             For lastItemId = 0 To DataGridView1.SelectedCells.Count - 1
                 ' Val reads the leading number, so "12" and "3abc" give 15. A text-only cell adds
-                ' 0. A value like "7.5" makes Integer.Parse throw, and the result is then 0.
+                ' 0, and a value like "7.5" adds 7.5.
                 Strtotal = Val(DataGridView1.SelectedCells(lastItemId).FormattedValue.ToString)
                 If Strtotal.Length <> 0 Then
-                    total = total + Integer.Parse(Strtotal)
+                    total = total + Decimal.Parse(Strtotal)
                 End If
             Next
             Return total.ToString

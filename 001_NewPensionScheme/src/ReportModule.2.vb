@@ -184,35 +184,38 @@ Partial Public Class ReportModule
             Me.Cursor = Cursors.WaitCursor
             ' The ledger rows are copied into the DataSet by Fill. The connection is only needed
             ' until the report is bound, and the report reads from the DataSet afterwards.
-            Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
-                Dim ds As New DataSet
-                Dim da As New SqlClient.SqlDataAdapter
-                cn.Open()
-                Dim Cmd As New SqlClient.SqlCommand(qyearLedger, cn)
-                ' The year and PPAN are sent as stored procedure parameters, typed as strings.
-                ' Apart from the empty check, no format check happens here, so any text entered
-                ' reaches the procedure as it is.
-                Cmd.Parameters.Add(New SqlClient.SqlParameter("@year", year))
-                Cmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", PPAN))
-                Cmd.CommandType = CommandType.StoredProcedure
-                da.SelectCommand = Cmd
-                da.Fill(ds)
-                Dim rptEmp As New Ledger_of_All_Employee
-                ' Tables(0) requires the procedure to return at least one result set. If it
-                ' returns none, Fill creates no table and this line throws.
-                rptEmp.SetDataSource(ds.Tables(0))
-                rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
-                rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-                ' The report window is not added as an owned form, unlike the other windows. It
-                ' therefore stays open after this screen closes.
-                Dim f As New frmrepo
-                f.CrystalReportViewer3.ReportSource = Nothing
-                f.CrystalReportViewer3.ReportSource = rptEmp
-                f.Show()
-                cn.Close()
-                cn.Dispose()
-            End Using
-            Me.Cursor = Cursors.Arrow
+            Try
+                Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
+                    Dim ds As New DataSet
+                    Dim da As New SqlClient.SqlDataAdapter
+                    cn.Open()
+                    Dim Cmd As New SqlClient.SqlCommand(qyearLedger, cn)
+                    ' The year and PPAN are sent as stored procedure parameters, typed as strings.
+                    ' Apart from the empty check, no format check happens here, so any text entered
+                    ' reaches the procedure as it is.
+                    Cmd.Parameters.Add(New SqlClient.SqlParameter("@year", year))
+                    Cmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", PPAN))
+                    Cmd.CommandType = CommandType.StoredProcedure
+                    da.SelectCommand = Cmd
+                    da.Fill(ds)
+                    Dim rptEmp As New Ledger_of_All_Employee
+                    ' Tables(0) requires the procedure to return at least one result set. If it
+                    ' returns none, Fill creates no table and this line throws.
+                    rptEmp.SetDataSource(ds.Tables(0))
+                    rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
+                    rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+                    ' The report window is not added as an owned form, unlike the other windows. It
+                    ' therefore stays open after this screen closes.
+                    Dim f As New frmrepo
+                    f.CrystalReportViewer3.ReportSource = Nothing
+                    f.CrystalReportViewer3.ReportSource = rptEmp
+                    f.Show()
+                    cn.Close()
+                    cn.Dispose()
+                End Using
+            Finally
+                Me.Cursor = Cursors.Arrow
+            End Try
         End If
     End Sub
 
@@ -225,27 +228,30 @@ Partial Public Class ReportModule
             Exit Sub
         Else
             Me.Cursor = Cursors.WaitCursor
-            Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
-                Dim ds As New DataSet
-                Dim da As New SqlClient.SqlDataAdapter
-                cn.Open()
-                Dim Cmd As New SqlClient.SqlCommand(qyearLedger, cn)
-                Cmd.Parameters.Add(New SqlClient.SqlParameter("@year", year))
-                Cmd.CommandType = CommandType.StoredProcedure
-                da.SelectCommand = Cmd
-                da.Fill(ds)
-                Dim rptEmp As New Ledger_of_All_Employee
-                rptEmp.SetDataSource(ds.Tables(0))
-                rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
-                rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-                Dim f As New frmrepo
-                f.CrystalReportViewer3.ReportSource = Nothing
-                f.CrystalReportViewer3.ReportSource = rptEmp
-                f.Show()
-                cn.Close()
-                cn.Dispose()
-            End Using
-            Me.Cursor = Cursors.Arrow
+            Try
+                Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
+                    Dim ds As New DataSet
+                    Dim da As New SqlClient.SqlDataAdapter
+                    cn.Open()
+                    Dim Cmd As New SqlClient.SqlCommand(qyearLedger, cn)
+                    Cmd.Parameters.Add(New SqlClient.SqlParameter("@year", year))
+                    Cmd.CommandType = CommandType.StoredProcedure
+                    da.SelectCommand = Cmd
+                    da.Fill(ds)
+                    Dim rptEmp As New Ledger_of_All_Employee
+                    rptEmp.SetDataSource(ds.Tables(0))
+                    rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
+                    rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+                    Dim f As New frmrepo
+                    f.CrystalReportViewer3.ReportSource = Nothing
+                    f.CrystalReportViewer3.ReportSource = rptEmp
+                    f.Show()
+                    cn.Close()
+                    cn.Dispose()
+                End Using
+            Finally
+                Me.Cursor = Cursors.Arrow
+            End Try
         End If
     End Sub
 
@@ -259,29 +265,32 @@ Partial Public Class ReportModule
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
-        Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
-            Dim ds As New DataSet
-            Dim da As New SqlClient.SqlDataAdapter
-            cn.Open()
-            Dim Cmd As New SqlClient.SqlCommand(qledger, cn)
-            Cmd.CommandType = CommandType.StoredProcedure
-            Cmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", PPAN))
-            da.SelectCommand = Cmd
-            da.Fill(ds)
-            ' rptNewLedgerHQ is used for this ledger and the all-employees ledger. The yearly
-            ' ledgers use Ledger_of_All_Employee instead.
-            Dim rptEmp As New rptNewLedgerHQ
-            rptEmp.SetDataSource(ds.Tables(0))
-            rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
-            rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-            Dim f As New frmrepo
-            f.CrystalReportViewer3.ReportSource = Nothing
-            f.CrystalReportViewer3.ReportSource = rptEmp
-            f.Show()
-            cn.Close()
-            cn.Dispose()
-        End Using
-        Me.Cursor = Cursors.Arrow
+        Try
+            Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
+                Dim ds As New DataSet
+                Dim da As New SqlClient.SqlDataAdapter
+                cn.Open()
+                Dim Cmd As New SqlClient.SqlCommand(qledger, cn)
+                Cmd.CommandType = CommandType.StoredProcedure
+                Cmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", PPAN))
+                da.SelectCommand = Cmd
+                da.Fill(ds)
+                ' rptNewLedgerHQ is used for this ledger and the all-employees ledger. The yearly
+                ' ledgers use Ledger_of_All_Employee instead.
+                Dim rptEmp As New rptNewLedgerHQ
+                rptEmp.SetDataSource(ds.Tables(0))
+                rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
+                rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+                Dim f As New frmrepo
+                f.CrystalReportViewer3.ReportSource = Nothing
+                f.CrystalReportViewer3.ReportSource = rptEmp
+                f.Show()
+                cn.Close()
+                cn.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
     End Sub
 
     Private Sub AllToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllToolStripMenuItem.Click
@@ -291,28 +300,31 @@ Partial Public Class ReportModule
         ' No parameters are sent, so the whole ledger comes back in one result set. On a large
         ' table the wait cursor stays on until Fill finishes.
         Dim qledger As String = "spAllLedger"
-        Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
-            Dim ds As New DataSet
-            Dim da As New SqlClient.SqlDataAdapter
-            cn.Open()
+        Try
+            Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
+                Dim ds As New DataSet
+                Dim da As New SqlClient.SqlDataAdapter
+                cn.Open()
 
-            Dim Cmd As New SqlClient.SqlCommand(qledger, cn)
-            Cmd.CommandType = CommandType.StoredProcedure
+                Dim Cmd As New SqlClient.SqlCommand(qledger, cn)
+                Cmd.CommandType = CommandType.StoredProcedure
 
-            da.SelectCommand = Cmd
-            da.Fill(ds)
-            Dim rptEmp As New rptNewLedgerHQ
-            rptEmp.SetDataSource(ds.Tables(0))
-            rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
-            rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-            Dim f As New frmrepo
-            f.CrystalReportViewer3.ReportSource = Nothing
-            f.CrystalReportViewer3.ReportSource = rptEmp
-            f.Show()
-            cn.Close()
-            cn.Dispose()
-        End Using
-        Me.Cursor = Cursors.Arrow
+                da.SelectCommand = Cmd
+                da.Fill(ds)
+                Dim rptEmp As New rptNewLedgerHQ
+                rptEmp.SetDataSource(ds.Tables(0))
+                rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
+                rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+                Dim f As New frmrepo
+                f.CrystalReportViewer3.ReportSource = Nothing
+                f.CrystalReportViewer3.ReportSource = rptEmp
+                f.Show()
+                cn.Close()
+                cn.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
 
     End Sub
 
@@ -332,28 +344,31 @@ Partial Public Class ReportModule
         End If
         Me.Cursor = Cursors.WaitCursor
 
-        Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
-            Dim ds As New DataSet
-            Dim da As New SqlClient.SqlDataAdapter
-            cn.Open()
-            Dim Cmd As New SqlClient.SqlCommand(qzero, cn)
-            Cmd.Parameters.Add(New SqlClient.SqlParameter("@year", year))
-            Cmd.Parameters.Add(New SqlClient.SqlParameter("@month", month))
-            Cmd.CommandType = CommandType.StoredProcedure
-            da.SelectCommand = Cmd
-            da.Fill(ds)
-            Dim rptEmp As New zerosalary
-            rptEmp.SetDataSource(ds.Tables(0))
-            rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
-            rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-            Dim f As New frmrepo
-            f.CrystalReportViewer3.ReportSource = Nothing
-            f.CrystalReportViewer3.ReportSource = rptEmp
-            f.Show()
-            cn.Close()
-            cn.Dispose()
-        End Using
-        Me.Cursor = Cursors.Arrow
+        Try
+            Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
+                Dim ds As New DataSet
+                Dim da As New SqlClient.SqlDataAdapter
+                cn.Open()
+                Dim Cmd As New SqlClient.SqlCommand(qzero, cn)
+                Cmd.Parameters.Add(New SqlClient.SqlParameter("@year", year))
+                Cmd.Parameters.Add(New SqlClient.SqlParameter("@month", month))
+                Cmd.CommandType = CommandType.StoredProcedure
+                da.SelectCommand = Cmd
+                da.Fill(ds)
+                Dim rptEmp As New zerosalary
+                rptEmp.SetDataSource(ds.Tables(0))
+                rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
+                rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+                Dim f As New frmrepo
+                f.CrystalReportViewer3.ReportSource = Nothing
+                f.CrystalReportViewer3.ReportSource = rptEmp
+                f.Show()
+                cn.Close()
+                cn.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
     End Sub
 
 
@@ -381,25 +396,28 @@ Partial Public Class ReportModule
         ' The list is built by the procedure with no input, then shown on legal paper in landscape
         ' like the other reports.
         Dim q As String = "spAllEmpListBUWise"
-        Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
-            Dim ds As New DataSet
-            Dim da As New SqlClient.SqlDataAdapter
-            cn.Open()
-            Dim Cmd As New SqlClient.SqlCommand(q, cn)
-            Cmd.CommandType = CommandType.StoredProcedure
-            da.SelectCommand = Cmd
-            da.Fill(ds)
-            Dim rptEmp As New List_of_All_Employee
-            rptEmp.SetDataSource(ds.Tables(0))
-            rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
-            rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
-            Dim f As New frmrepo
-            f.CrystalReportViewer3.ReportSource = Nothing
-            f.CrystalReportViewer3.ReportSource = rptEmp
-            f.Show()
-            cn.Close()
-            cn.Dispose()
-        End Using
-        Me.Cursor = Cursors.Arrow
+        Try
+            Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
+                Dim ds As New DataSet
+                Dim da As New SqlClient.SqlDataAdapter
+                cn.Open()
+                Dim Cmd As New SqlClient.SqlCommand(q, cn)
+                Cmd.CommandType = CommandType.StoredProcedure
+                da.SelectCommand = Cmd
+                da.Fill(ds)
+                Dim rptEmp As New List_of_All_Employee
+                rptEmp.SetDataSource(ds.Tables(0))
+                rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
+                rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape
+                Dim f As New frmrepo
+                f.CrystalReportViewer3.ReportSource = Nothing
+                f.CrystalReportViewer3.ReportSource = rptEmp
+                f.Show()
+                cn.Close()
+                cn.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
     End Sub
 End Class

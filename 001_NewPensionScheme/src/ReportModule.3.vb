@@ -21,36 +21,37 @@ Partial Public Class ReportModule
                                    "    FROM  NPS LEFT OUTER JOIN  allEMPDETAIL ON NPS.NpsNumber = allEMPDETAIL.[NPS Number]" & _
                                    " LEFT OUTER JOIN    EmpDetail ON NPS.NpsNumber = EmpDetail.[NPS Number] GROUP BY NPS.NpsNumber, EmpDetail.Emp_Name, EmpDetail.PRAN, allEMPDETAIL.PRAN "
 
-        Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
-            Dim ds As New DataSet
-            Dim da As SqlDataAdapter = New SqlDataAdapter
-            MyConnection.Open()
-            Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
-            cmd.CommandType = CommandType.Text
-            da.SelectCommand = cmd
+        Try
+            Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
+                Dim ds As New DataSet
+                Dim da As SqlDataAdapter = New SqlDataAdapter
+                MyConnection.Open()
+                Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
+                cmd.CommandType = CommandType.Text
+                da.SelectCommand = cmd
 
-            da.Fill(ds)
+                da.Fill(ds)
 
 
-            Dim objrpt As New List_of_Employees
-            ' Binds the first result set. A query or procedure that returns no result set leaves
-            ' Tables empty, and Tables(0) throws.
-            objrpt.SetDataSource(ds.Tables(0))
-            objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-            objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
+                Dim objrpt As New List_of_Employees
+                ' Binds the first result set. A query or procedure that returns no result set leaves
+                ' Tables empty, and Tables(0) throws.
+                objrpt.SetDataSource(ds.Tables(0))
+                objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+                objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
 
-            frm.CrystalReportViewer3.ReportSource = objrpt
-            ' The viewer is non-modal and reads from the already filled DataSet. Closing the
-            ' connection after Show does not empty the report.
-            frm.Show()
-            MyConnection.Close()
-            MyConnection.Dispose()
-        End Using
-        ' Reached only when the query and report load succeed. An exception leaves the wait cursor
-        ' in place.
-        Me.Cursor = Cursors.Default
+                frm.CrystalReportViewer3.ReportSource = objrpt
+                ' The viewer is non-modal and reads from the already filled DataSet. Closing the
+                ' connection after Show does not empty the report.
+                frm.Show()
+                MyConnection.Close()
+                MyConnection.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub ListOfAllBillUnitsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfAllBillUnitsToolStripMenuItem1.Click
@@ -58,29 +59,32 @@ Partial Public Class ReportModule
 
         Dim L_STRQUERY As String = "spRptBillUnitList"
 
-        Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
-            Dim ds As New DataSet
-            Dim da As SqlDataAdapter = New SqlDataAdapter
-            MyConnection.Open()
-            Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
-            cmd.CommandType = CommandType.StoredProcedure
-            da.SelectCommand = cmd
-            da.Fill(ds)
+        Try
+            Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
+                Dim ds As New DataSet
+                Dim da As SqlDataAdapter = New SqlDataAdapter
+                MyConnection.Open()
+                Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
+                cmd.CommandType = CommandType.StoredProcedure
+                da.SelectCommand = cmd
+                da.Fill(ds)
 
 
-            Dim objrpt As New List_of_All_Bill_Units
-            objrpt.SetDataSource(ds.Tables(0))
-            objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-            objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
+                Dim objrpt As New List_of_All_Bill_Units
+                objrpt.SetDataSource(ds.Tables(0))
+                objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+                objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
 
-            frm.CrystalReportViewer3.ReportSource = objrpt
-            frm.Show()
-            MyConnection.Close()
-            MyConnection.Dispose()
-        End Using
-        Me.Cursor = Cursors.Default
+                frm.CrystalReportViewer3.ReportSource = objrpt
+                frm.Show()
+                MyConnection.Close()
+                MyConnection.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub UpdatePRANToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatePRANToolStripMenuItem.Click
@@ -117,95 +121,104 @@ Partial Public Class ReportModule
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
-        Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
+        Try
+            Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
 
-            Dim ds As New DataSet
-            Dim da As SqlDataAdapter = New SqlDataAdapter
-            MyConnection.Open()
-            Dim cmd As New SqlCommand(L_strquery, MyConnection)
-            cmd.CommandType = CommandType.StoredProcedure
-            ' Year and month go to the procedure as text parameters, unchecked. Whether they are
-            ' numeric is left to the procedure.
-            cmd.Parameters.Add(New SqlParameter("@year", l_stryear))
-            cmd.Parameters.Add(New SqlParameter("@month", l_strMonth))
+                Dim ds As New DataSet
+                Dim da As SqlDataAdapter = New SqlDataAdapter
+                MyConnection.Open()
+                Dim cmd As New SqlCommand(L_strquery, MyConnection)
+                cmd.CommandType = CommandType.StoredProcedure
+                ' Year and month go to the procedure as text parameters, unchecked. Whether they are
+                ' numeric is left to the procedure.
+                cmd.Parameters.Add(New SqlParameter("@year", l_stryear))
+                cmd.Parameters.Add(New SqlParameter("@month", l_strMonth))
 
-            da.SelectCommand = cmd
-            da.Fill(ds)
+                da.SelectCommand = cmd
+                da.Fill(ds)
 
 
-            Dim objrpt As New monthlyblankpran
-            objrpt.SetDataSource(ds.Tables(0))
-            objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-            objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
+                Dim objrpt As New monthlyblankpran
+                objrpt.SetDataSource(ds.Tables(0))
+                objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+                objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
 
-            frm.CrystalReportViewer3.ReportSource = objrpt
-            frm.Show()
-            MyConnection.Close()
-            MyConnection.Dispose()
-        End Using
-        Me.Cursor = Cursors.Default
+                frm.CrystalReportViewer3.ReportSource = objrpt
+                frm.Show()
+                MyConnection.Close()
+                MyConnection.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
 
     Private Sub ListOfPRANNotAllotedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfPRANNotAllotedToolStripMenuItem.Click
         Dim L_STRQUERY As String = "spRptListOfPRANNotAlloted"
         Me.Cursor = Cursors.WaitCursor
-        Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
-            Dim ds As New DataSet
-            Dim da As SqlDataAdapter = New SqlDataAdapter
-            MyConnection.Open()
-            Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
-            cmd.CommandType = CommandType.StoredProcedure
-            da.SelectCommand = cmd
+        Try
+            Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
+                Dim ds As New DataSet
+                Dim da As SqlDataAdapter = New SqlDataAdapter
+                MyConnection.Open()
+                Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
+                cmd.CommandType = CommandType.StoredProcedure
+                da.SelectCommand = cmd
 
-            da.Fill(ds)
+                da.Fill(ds)
 
 
-            Dim objrpt As New rptListofPRANNOTALLOTED
-            objrpt.SetDataSource(ds.Tables(0))
-            objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-            objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
+                Dim objrpt As New rptListofPRANNOTALLOTED
+                objrpt.SetDataSource(ds.Tables(0))
+                objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+                objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
 
-            frm.CrystalReportViewer3.ReportSource = objrpt
-            frm.Show()
-            MyConnection.Close()
-            MyConnection.Dispose()
-        End Using
-        Me.Cursor = Cursors.Default
+                frm.CrystalReportViewer3.ReportSource = objrpt
+                frm.Show()
+                MyConnection.Close()
+                MyConnection.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub ListOfAllPRANALLOTEDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfAllPRANALLOTEDToolStripMenuItem.Click
         Dim L_STRQUERY As String = "spRptListOfAllPRANALLOTED"
         Me.Cursor = Cursors.WaitCursor
 
-        Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
-            Dim ds As New DataSet
-            Dim da As SqlDataAdapter = New SqlDataAdapter
-            MyConnection.Open()
-            Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
-            cmd.CommandType = CommandType.StoredProcedure
-            da.SelectCommand = cmd
+        Try
+            Using MyConnection As New SqlClient.SqlConnection(ServerAdd())
+                Dim ds As New DataSet
+                Dim da As SqlDataAdapter = New SqlDataAdapter
+                MyConnection.Open()
+                Dim cmd As New SqlCommand(L_STRQUERY, MyConnection)
+                cmd.CommandType = CommandType.StoredProcedure
+                da.SelectCommand = cmd
 
-            da.Fill(ds)
+                da.Fill(ds)
 
 
-            Dim objrpt As New rptListofPRANALLOTED
-            objrpt.SetDataSource(ds.Tables(0))
-            objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-            objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
+                Dim objrpt As New rptListofPRANALLOTED
+                objrpt.SetDataSource(ds.Tables(0))
+                objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+                objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
 
-            frm.CrystalReportViewer3.ReportSource = objrpt
-            frm.Show()
-            MyConnection.Close()
-            MyConnection.Dispose()
-        End Using
-        Me.Cursor = Cursors.Default
+                frm.CrystalReportViewer3.ReportSource = objrpt
+                frm.Show()
+                MyConnection.Close()
+                MyConnection.Dispose()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub InsertBillUnitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -282,9 +295,9 @@ Partial Public Class ReportModule
             Da.Fill(DS)
             If DS.Tables(0).Rows.Count > 0 Then
                 ' COUNT(*) without GROUP BY always returns exactly one row, so the Else branch
-                ' does not run. Under "#,##" a count of 0 formats to an empty string, and 1234567
-                ' shows as "1,234,567".
-                Me.Label40.Text = Format(DS.Tables(0).Rows(0).Item("data"), "#,##")
+                ' does not run. Under "#,##0" a count of 0 shows as "0", and 1234567 shows as
+                ' "1,234,567".
+                Me.Label40.Text = Format(DS.Tables(0).Rows(0).Item("data"), "#,##0")
             Else
                 Me.Label40.Text = "0"
             End If
@@ -301,11 +314,12 @@ Partial Public Class ReportModule
             MyCon.Open()
             ' Balance is total uploaded, minus total input from NPS_OLD, plus reserved amounts
             ' from DATANOTSEND (0 when that table has no rows). For example, uploaded 1,000, input
-            ' 1,200 and reserved 150 give -50. None of the three sums is limited to the current
-            ' PAO.
-            Dim strQuery As String = "select (SUM(SCB+GCB)-(select SUM(SCB+GCB) from NPS_OLD)+ isnull((select SUM(SCB+GCB) from DATANOTSEND),0)) as Balance from uploaddataNSDL_OLD"
+            ' 1,200 and reserved 150 give -50. Each of the three sums is limited to the current
+            ' PAO, as the totals beside it are.
+            Dim strQuery As String = "select (SUM(SCB+GCB)-(select SUM(SCB+GCB) from NPS_OLD where PAO = @pPAO)+ isnull((select SUM(SCB+GCB) from DATANOTSEND where PAO = @pPAO),0)) as Balance from uploaddataNSDL_OLD where PAO = @pPAO"
             Dim Cmd As New SqlClient.SqlCommand(strQuery, MyCon)
             Cmd.CommandType = CommandType.Text
+            Cmd.Parameters.Add(New SqlParameter("@pPAO", pPAO))
             Da.SelectCommand = Cmd
             Da.Fill(DS)
             If DS.Tables(0).Rows.Count > 0 Then
@@ -315,9 +329,8 @@ Partial Public Class ReportModule
                 ' previous text.
                 If IsNumeric(DS.Tables(0).Rows(0).Item("Balance")) Then
 
-                    ' "#,##" rounds away the fraction and ".00" is appended as literal text, so
-                    ' 1234.56 shows as "1,235.00".
-                    Me.Label36.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Balance"), "#,##") & ".00"
+                    ' "#,###.00" keeps the paise, so 1234.56 shows as "1,234.56".
+                    Me.Label36.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Balance"), "#,###.00")
                     Dim cr As New RupeeToWord.ConvertRupees()
                     ' Val turns the field into a Double for the words converter.
                     Me.Label38.Text = "₹ " & cr.RupeesToWord(Val(DS.Tables(0).Rows(0).Item("Balance")))
@@ -348,7 +361,7 @@ Partial Public Class ReportModule
             Me.Label22.Text = "No. of PranLess Subscribers "
             If DS.Tables(0).Rows.Count > 0 Then
 
-                Me.Label21.Text = Format(DS.Tables(0).Rows(0).Item("data"), "#,##")
+                Me.Label21.Text = Format(DS.Tables(0).Rows(0).Item("data"), "#,##0")
 
 
             End If
@@ -364,10 +377,10 @@ Partial Public Class ReportModule
             Dim DS As New DataSet
             Dim Da As New SqlDataAdapter
             MyCon.Open()
-            ' Rows are grouped per PAO and period. TOP (1) keeps the group with the latest year,
-            ' then the latest month, across all PAOs.
+            ' Rows of the current PAO are grouped per period. TOP (1) keeps the group with the
+            ' latest year, then the latest month.
             Dim strQuery As String = "SELECT     TOP (1) COUNT(DISTINCT NpsNumber) AS Count, PAO, PYear, PMonth " & _
-                                     "FROM  NPS GROUP BY PAO, PYear, PMonth ORDER BY PYear DESC, PMonth DESC"
+                                     "FROM  NPS WHERE PAO = @pPAO GROUP BY PAO, PYear, PMonth ORDER BY PYear DESC, PMonth DESC"
             Dim Cmd As New SqlClient.SqlCommand(strQuery, MyCon)
             Cmd.CommandType = CommandType.Text
             Cmd.Parameters.Add(New SqlParameter("@pPAO", pPAO))
@@ -397,7 +410,7 @@ Partial Public Class ReportModule
             Da.SelectCommand = Cmd
             Da.Fill(DS)
             If DS.Tables(0).Rows.Count > 0 Then
-                Me.Label19.Text = Format(DS.Tables(0).Rows(0).Item("Count"), "#,##")
+                Me.Label19.Text = Format(DS.Tables(0).Rows(0).Item("Count"), "#,##0")
             End If
             MyCon.Close()
         End Using
@@ -419,7 +432,7 @@ Partial Public Class ReportModule
             If DS.Tables(0).Rows.Count > 0 Then
                 ' Shows the amount with the row count in brackets. An amount of 12500 with 3 rows
                 ' shows as "₹ 12,500.00 (3)".
-                Me.Label13.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,##") & ".00 (" & Format(DS.Tables(0).Rows(0).Item("Count"), "#,##") & ")"
+                Me.Label13.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,###.00") & " (" & Format(DS.Tables(0).Rows(0).Item("Count"), "#,##") & ")"
                 Dim cr As New RupeeToWord.ConvertRupees()
                 Me.Label10.Text = "₹ " & cr.RupeesToWord(Val(DS.Tables(0).Rows(0).Item("Amount")))
             End If
@@ -450,7 +463,7 @@ Partial Public Class ReportModule
             If DS.Tables(0).Rows.Count > 0 Then
 
                 Me.Label1.Text = "Input Amount For " & MonthName(DS.Tables(0).Rows(0).Item("PMonth")) & "-" & DS.Tables(0).Rows(0).Item("Pyear")
-                Me.Label3.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,##") & ".00 (" & Format(DS.Tables(0).Rows(0).Item("Count"), "#,##") & ")"
+                Me.Label3.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,###.00") & " (" & Format(DS.Tables(0).Rows(0).Item("Count"), "#,##") & ")"
                 Dim cr As New RupeeToWord.ConvertRupees()
                 Me.Label8.Text = "₹ " & cr.RupeesToWord(Val(DS.Tables(0).Rows(0).Item("Amount")))
 
@@ -479,7 +492,7 @@ Partial Public Class ReportModule
 
 
                 Me.Label2.Text = "Upload Amount For " & MonthName(DS.Tables(0).Rows(0).Item("PMonth")) & "-" & DS.Tables(0).Rows(0).Item("Pyear")
-                Me.Label4.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,##") & ".00 (" & Format(DS.Tables(0).Rows(0).Item("Count"), "#,##") & ")"
+                Me.Label4.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,###.00") & " (" & Format(DS.Tables(0).Rows(0).Item("Count"), "#,##") & ")"
                 Dim cr As New RupeeToWord.ConvertRupees()
                 Me.Label5.Text = "₹ " & cr.RupeesToWord(Val(DS.Tables(0).Rows(0).Item("Amount")))
 
@@ -507,7 +520,7 @@ Partial Public Class ReportModule
             Me.Label34.Text = "Total Uploaded Amount "
             If DS.Tables(0).Rows.Count > 0 Then
 
-                ' Unlike the other amount labels, "#,###.00" keeps two real decimals, so 1234.5
+                ' As on the other amount labels, "#,###.00" keeps two real decimals, so 1234.5
                 ' shows as "1,234.50".
                 Me.Label32.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,###.00")
                 Dim cr As New RupeeToWord.ConvertRupees()
@@ -535,7 +548,7 @@ Partial Public Class ReportModule
             Me.Label9.Text = "Total Input Data Amount "
             If DS.Tables(0).Rows.Count > 0 Then
 
-                Me.Label14.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,##") & ".00"
+                Me.Label14.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Amount"), "#,###.00")
 
                 Dim cr As New RupeeToWord.ConvertRupees()
                 Me.Label11.Text = "₹ " & cr.RupeesToWord(Val(DS.Tables(0).Rows(0).Item("Amount")))

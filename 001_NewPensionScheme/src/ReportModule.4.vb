@@ -138,33 +138,36 @@ Partial Public Class ReportModule
         Me.Cursor = Cursors.WaitCursor
         ' End Using disposes the connection even if Fill throws. The explicit Close is then a
         ' no-op.
-        Using SqlCon As New SqlConnection(ServerAdd())
+        Try
+            Using SqlCon As New SqlConnection(ServerAdd())
 
-            Dim sqlDa As New SqlDataAdapter()
-            SqlCon.Open()
-            Dim sqlCmd As New SqlCommand(ssql, SqlCon)
-            sqlCmd.CommandType = CommandType.StoredProcedure
+                Dim sqlDa As New SqlDataAdapter()
+                SqlCon.Open()
+                Dim sqlCmd As New SqlCommand(ssql, SqlCon)
+                sqlCmd.CommandType = CommandType.StoredProcedure
 
-            sqlDa.SelectCommand = sqlCmd
-            sqlDa.Fill(ds)
-            Dim PAOWISELIST1 As New PAOWISELIST()
+                sqlDa.SelectCommand = sqlCmd
+                sqlDa.Fill(ds)
+                Dim PAOWISELIST1 As New PAOWISELIST()
 
-            ' Only the first result set of the procedure feeds the report. If the procedure
-            ' returns no result set, Tables(0) throws.
-            PAOWISELIST1.SetDataSource(ds.Tables(0))
-            ' Wide unit-wise listings print on legal landscape. The Non-IRA list uses A4 portrait.
-            PAOWISELIST1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
-            PAOWISELIST1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                ' Only the first result set of the procedure feeds the report. If the procedure
+                ' returns no result set, Tables(0) throws.
+                PAOWISELIST1.SetDataSource(ds.Tables(0))
+                ' Wide unit-wise listings print on legal landscape. The Non-IRA list uses A4 portrait.
+                PAOWISELIST1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
+                PAOWISELIST1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
 
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
-            frm.CrystalReportViewer3.ReportSource = PAOWISELIST1
-            ' The viewer form is shown modeless, so each click opens another viewer. The
-            ' connection closes once the data is in the DataSet, and the report does not need it.
-            frm.Show()
-            SqlCon.Close()
-        End Using
-        Me.Cursor = Cursors.Default
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
+                frm.CrystalReportViewer3.ReportSource = PAOWISELIST1
+                ' The viewer form is shown modeless, so each click opens another viewer. The
+                ' connection closes once the data is in the DataSet, and the report does not need it.
+                frm.Show()
+                SqlCon.Close()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub NonIRASubscriberListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NonIRASubscriberListToolStripMenuItem.Click
@@ -173,29 +176,32 @@ Partial Public Class ReportModule
         Dim ssql As String
         ssql = "spNonIRA"
         Me.Cursor = Cursors.WaitCursor
-        Using SqlCon As New SqlConnection(ServerAdd())
+        Try
+            Using SqlCon As New SqlConnection(ServerAdd())
 
-            Dim sqlDa As New SqlDataAdapter()
-            SqlCon.Open()
-            Dim sqlCmd As New SqlCommand(ssql, SqlCon)
-            sqlCmd.CommandType = CommandType.StoredProcedure
-            ' The list is limited to the PAO held in pPAO.
-            sqlCmd.Parameters.AddWithValue("@PAo", pPAO)
-            sqlDa.SelectCommand = sqlCmd
-            sqlDa.Fill(ds)
-            Dim NonIRARPT As New rptNonIRA
+                Dim sqlDa As New SqlDataAdapter()
+                SqlCon.Open()
+                Dim sqlCmd As New SqlCommand(ssql, SqlCon)
+                sqlCmd.CommandType = CommandType.StoredProcedure
+                ' The list is limited to the PAO held in pPAO.
+                sqlCmd.Parameters.AddWithValue("@PAo", pPAO)
+                sqlDa.SelectCommand = sqlCmd
+                sqlDa.Fill(ds)
+                Dim NonIRARPT As New rptNonIRA
 
-            NonIRARPT.SetDataSource(ds.Tables(0))
-            NonIRARPT.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-            NonIRARPT.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
+                NonIRARPT.SetDataSource(ds.Tables(0))
+                NonIRARPT.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+                NonIRARPT.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
 
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
-            frm.CrystalReportViewer3.ReportSource = NonIRARPT
-            frm.Show()
-            SqlCon.Close()
-        End Using
-        Me.Cursor = Cursors.Default
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
+                frm.CrystalReportViewer3.ReportSource = NonIRARPT
+                frm.Show()
+                SqlCon.Close()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
     Private Sub ComprisionListWithEDPNSDLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComprisionListWithEDPNSDLToolStripMenuItem.Click
@@ -204,28 +210,31 @@ Partial Public Class ReportModule
         Dim ssql As String
         ssql = "spNameandPRAnwisecomprisionlist"
         Me.Cursor = Cursors.WaitCursor
-        Using SqlCon As New SqlConnection(ServerAdd())
+        Try
+            Using SqlCon As New SqlConnection(ServerAdd())
 
-            Dim sqlDa As New SqlDataAdapter()
-            SqlCon.Open()
-            Dim sqlCmd As New SqlCommand(ssql, SqlCon)
-            sqlCmd.CommandType = CommandType.StoredProcedure
-            sqlDa.SelectCommand = sqlCmd
-            sqlDa.Fill(ds)
+                Dim sqlDa As New SqlDataAdapter()
+                SqlCon.Open()
+                Dim sqlCmd As New SqlCommand(ssql, SqlCon)
+                sqlCmd.CommandType = CommandType.StoredProcedure
+                sqlDa.SelectCommand = sqlCmd
+                sqlDa.Fill(ds)
 
-            Dim rptNameCompisionList1 As New rptNameCompisionList
+                Dim rptNameCompisionList1 As New rptNameCompisionList
 
-            rptNameCompisionList1.SetDataSource(ds.Tables(0))
-            rptNameCompisionList1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
-            rptNameCompisionList1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                rptNameCompisionList1.SetDataSource(ds.Tables(0))
+                rptNameCompisionList1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
+                rptNameCompisionList1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
 
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
-            frm.CrystalReportViewer3.ReportSource = rptNameCompisionList1
-            frm.Show()
-            SqlCon.Close()
-        End Using
-        Me.Cursor = Cursors.Default
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
+                frm.CrystalReportViewer3.ReportSource = rptNameCompisionList1
+                frm.Show()
+                SqlCon.Close()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -259,31 +268,34 @@ Partial Public Class ReportModule
 
         End If
         Me.Cursor = Cursors.WaitCursor
-        Using SqlCon As New SqlConnection(ServerAdd())
-            Dim ds As New DataSet()
-            Dim sqlDa As New SqlDataAdapter()
-            SqlCon.Open()
-            Dim sqlCmd As New SqlCommand(ssql, SqlCon)
-            sqlCmd.CommandType = CommandType.StoredProcedure
-            ' Year and month go through as the typed strings, with no numeric check. AddWithValue
-            ' sends them as text, and any conversion happens on the server.
-            sqlCmd.Parameters.AddWithValue("@year", times)
-            sqlCmd.Parameters.AddWithValue("@month", timess)
-            sqlCmd.Parameters.AddWithValue("@pao", pPAO)
-            sqlDa.SelectCommand = sqlCmd
-            sqlDa.Fill(ds)
-            Dim rptOutofPAO1 As New rptOutofPAO
-            rptOutofPAO1.SetDataSource(ds.Tables(0))
-            rptOutofPAO1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
-            rptOutofPAO1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+        Try
+            Using SqlCon As New SqlConnection(ServerAdd())
+                Dim ds As New DataSet()
+                Dim sqlDa As New SqlDataAdapter()
+                SqlCon.Open()
+                Dim sqlCmd As New SqlCommand(ssql, SqlCon)
+                sqlCmd.CommandType = CommandType.StoredProcedure
+                ' Year and month go through as the typed strings, with no numeric check. AddWithValue
+                ' sends them as text, and any conversion happens on the server.
+                sqlCmd.Parameters.AddWithValue("@year", times)
+                sqlCmd.Parameters.AddWithValue("@month", timess)
+                sqlCmd.Parameters.AddWithValue("@pao", pPAO)
+                sqlDa.SelectCommand = sqlCmd
+                sqlDa.Fill(ds)
+                Dim rptOutofPAO1 As New rptOutofPAO
+                rptOutofPAO1.SetDataSource(ds.Tables(0))
+                rptOutofPAO1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
+                rptOutofPAO1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
 
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
-            frm.CrystalReportViewer3.ReportSource = rptOutofPAO1
-            frm.Show()
-            SqlCon.Close()
-        End Using
-        Me.Cursor = Cursors.Default
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
+                frm.CrystalReportViewer3.ReportSource = rptOutofPAO1
+                frm.Show()
+                SqlCon.Close()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub ListOfPersonsOUTOfNERToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfPersonsOUTOfNERToolStripMenuItem.Click
@@ -303,31 +315,34 @@ Partial Public Class ReportModule
 
         End If
         Me.Cursor = Cursors.WaitCursor
-        Using SqlCon As New SqlConnection(ServerAdd())
-            Dim ds As New DataSet()
-            Dim sqlDa As New SqlDataAdapter()
-            SqlCon.Open()
-            Dim sqlCmd As New SqlCommand(ssql, SqlCon)
-            sqlCmd.CommandType = CommandType.StoredProcedure
-            sqlCmd.Parameters.AddWithValue("@year", times)
-            ' Unlike the out-of-PAO report, pPAO is not passed, so this call is not limited to one
-            ' PAO.
-            sqlCmd.Parameters.AddWithValue("@month", timess)
+        Try
+            Using SqlCon As New SqlConnection(ServerAdd())
+                Dim ds As New DataSet()
+                Dim sqlDa As New SqlDataAdapter()
+                SqlCon.Open()
+                Dim sqlCmd As New SqlCommand(ssql, SqlCon)
+                sqlCmd.CommandType = CommandType.StoredProcedure
+                sqlCmd.Parameters.AddWithValue("@year", times)
+                ' Unlike the out-of-PAO report, pPAO is not passed, so this call is not limited to one
+                ' PAO.
+                sqlCmd.Parameters.AddWithValue("@month", timess)
 
-            sqlDa.SelectCommand = sqlCmd
-            sqlDa.Fill(ds)
-            Dim rptOutofNER1 As New rptOutofNER
-            rptOutofNER1.SetDataSource(ds.Tables(0))
-            rptOutofNER1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
-            rptOutofNER1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                sqlDa.SelectCommand = sqlCmd
+                sqlDa.Fill(ds)
+                Dim rptOutofNER1 As New rptOutofNER
+                rptOutofNER1.SetDataSource(ds.Tables(0))
+                rptOutofNER1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
+                rptOutofNER1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
 
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
-            frm.CrystalReportViewer3.ReportSource = rptOutofNER1
-            frm.Show()
-            SqlCon.Close()
-        End Using
-        Me.Cursor = Cursors.Default
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
+                frm.CrystalReportViewer3.ReportSource = rptOutofNER1
+                frm.Show()
+                SqlCon.Close()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -348,30 +363,33 @@ Partial Public Class ReportModule
 
         End If
         Me.Cursor = Cursors.WaitCursor
-        Using SqlCon As New SqlConnection(ServerAdd())
-            Dim ds As New DataSet()
-            Dim sqlDa As New SqlDataAdapter()
-            SqlCon.Open()
-            Dim sqlCmd As New SqlCommand(ssql, SqlCon)
-            sqlCmd.CommandType = CommandType.StoredProcedure
-            sqlCmd.Parameters.AddWithValue("@year", times)
-            ' Only year and month are passed. pPAO is not part of this call.
-            sqlCmd.Parameters.AddWithValue("@month", timess)
+        Try
+            Using SqlCon As New SqlConnection(ServerAdd())
+                Dim ds As New DataSet()
+                Dim sqlDa As New SqlDataAdapter()
+                SqlCon.Open()
+                Dim sqlCmd As New SqlCommand(ssql, SqlCon)
+                sqlCmd.CommandType = CommandType.StoredProcedure
+                sqlCmd.Parameters.AddWithValue("@year", times)
+                ' Only year and month are passed. pPAO is not part of this call.
+                sqlCmd.Parameters.AddWithValue("@month", timess)
 
-            sqlDa.SelectCommand = sqlCmd
-            sqlDa.Fill(ds)
-            Dim rptBUWithoutDDO1 As New rptBUWithoutDDo
-            rptBUWithoutDDO1.SetDataSource(ds.Tables(0))
-            rptBUWithoutDDO1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
-            rptBUWithoutDDO1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
+                sqlDa.SelectCommand = sqlCmd
+                sqlDa.Fill(ds)
+                Dim rptBUWithoutDDO1 As New rptBUWithoutDDo
+                rptBUWithoutDDO1.SetDataSource(ds.Tables(0))
+                rptBUWithoutDDO1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
+                rptBUWithoutDDO1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
 
-            Dim frm As New frmrepo()
-            frm.CrystalReportViewer3.ReportSource = Nothing
-            frm.CrystalReportViewer3.ReportSource = rptBUWithoutDDO1
-            frm.Show()
-            SqlCon.Close()
-        End Using
-        Me.Cursor = Cursors.Default
+                Dim frm As New frmrepo()
+                frm.CrystalReportViewer3.ReportSource = Nothing
+                frm.CrystalReportViewer3.ReportSource = rptBUWithoutDDO1
+                frm.Show()
+                SqlCon.Close()
+            End Using
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -399,11 +417,11 @@ Partial Public Class ReportModule
             ExportToText("use [" & DB & "]; select * from sys.tables", bcakupPATH & "tables.txt")
 
 
-            ' Shell starts zip.exe hidden and returns without waiting for it, since Wait is left
-            ' False. The message box and the deletion below follow straight after. zip.exe must be
+            ' Shell starts zip.exe hidden and, with Wait True, returns once it has finished, so
+            ' the message box and the deletion below follow a complete archive. zip.exe must be
             ' found from the process's working directory or path. -r adds the folder recursively
             ' and -P sets the archive password.
-            Shell("zip.exe -r -P ZIP_PASSWORD d:\back.zip D:\srinpsbackup", AppWinStyle.Hide)
+            Shell("zip.exe -r -P ZIP_PASSWORD d:\back.zip D:\srinpsbackup", AppWinStyle.Hide, True)
             MsgBox("File is Ready on D:\back.zip")
             If (System.IO.Directory.Exists("D:\srinpsbackup")) Then
 

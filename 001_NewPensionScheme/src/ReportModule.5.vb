@@ -59,40 +59,43 @@ Partial Public Class ReportModule
     ''' or null or because no EmpDetail row matches.
     ''' </summary>
     Private Sub TotalOfPranlessContributionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalOfPranlessContributionsToolStripMenuItem.Click
-        Using Con As SqlClient.SqlConnection = New SqlClient.SqlConnection(ServerAdd)
-            Dim dscashmemo As New DataSet
+        Try
+            Using Con As SqlClient.SqlConnection = New SqlClient.SqlConnection(ServerAdd)
+                Dim dscashmemo As New DataSet
 
-            Dim sdR As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter
-            Con.Open()
-            Cursor = Cursors.WaitCursor
+                Dim sdR As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter
+                Con.Open()
+                Cursor = Cursors.WaitCursor
 
-            ' EmpDetail.PRAN is in the GROUP BY only so that HAVING can test it. Someone paid
-            ' under two bill units gives two rows, and a zero or negative total is left out. DDO
-            ' code is null when the bill unit has no BillUnit row.
-            Dim QryString As String = " SELECT     NPS.NpsNumber, NPS.BillUnit, NPS.EmpName, SUM(NPS.amt) AS Amount, BillUnit.[DDO code] FROM         NPS LEFT OUTER JOIN     BillUnit ON NPS.BillUnit = BillUnit.BillUnit LEFT OUTER JOIN     EmpDetail ON NPS.NpsNumber = EmpDetail.[NPS Number] GROUP BY NPS.NpsNumber, NPS.BillUnit, NPS.EmpName, EmpDetail.PRAN, BillUnit.[DDO code] HAVING      (EmpDetail.PRAN = N'' OR EmpDetail.PRAN IS NULL) AND (SUM(NPS.amt) > 0) ORDER BY NPS.NpsNumber"
+                ' EmpDetail.PRAN is in the GROUP BY only so that HAVING can test it. Someone paid
+                ' under two bill units gives two rows, and a zero or negative total is left out. DDO
+                ' code is null when the bill unit has no BillUnit row.
+                Dim QryString As String = " SELECT     NPS.NpsNumber, NPS.BillUnit, NPS.EmpName, SUM(NPS.amt) AS Amount, BillUnit.[DDO code] FROM         NPS LEFT OUTER JOIN     BillUnit ON NPS.BillUnit = BillUnit.BillUnit LEFT OUTER JOIN     EmpDetail ON NPS.NpsNumber = EmpDetail.[NPS Number] GROUP BY NPS.NpsNumber, NPS.BillUnit, NPS.EmpName, EmpDetail.PRAN, BillUnit.[DDO code] HAVING      (EmpDetail.PRAN = N'' OR EmpDetail.PRAN IS NULL) AND (SUM(NPS.amt) > 0) ORDER BY NPS.NpsNumber"
 
-            Dim cmdR As SqlClient.SqlCommand = New SqlClient.SqlCommand(QryString, Con)
-            cmdR.CommandType = CommandType.Text
+                Dim cmdR As SqlClient.SqlCommand = New SqlClient.SqlCommand(QryString, Con)
+                cmdR.CommandType = CommandType.Text
 
-            sdR.SelectCommand = cmdR
-            sdR.Fill(dscashmemo)
+                sdR.SelectCommand = cmdR
+                sdR.Fill(dscashmemo)
 
-            Dim rptNew As New rptPranlessTotal
-            rptNew.SetDataSource(dscashmemo.Tables(0))
-            rptNew.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
-            rptNew.PrintOptions.PaperOrientation = CrystalDecisions.[Shared].PaperOrientation.Landscape
+                Dim rptNew As New rptPranlessTotal
+                rptNew.SetDataSource(dscashmemo.Tables(0))
+                rptNew.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
+                rptNew.PrintOptions.PaperOrientation = CrystalDecisions.[Shared].PaperOrientation.Landscape
 
-            Dim frm As New frmrepo
-            frm.CrystalReportViewer3.ReportSource = Nothing
-            frm.CrystalReportViewer3.ReportSource = rptNew
+                Dim frm As New frmrepo
+                frm.CrystalReportViewer3.ReportSource = Nothing
+                frm.CrystalReportViewer3.ReportSource = rptNew
 
-            frm.Show()
+                frm.Show()
 
-            Con.Close()
-        End Using
-
-        ' The cursor is reset after the Using block, once the report form has been shown.
-        Cursor = Cursors.Default
+                Con.Close()
+            End Using
+        Finally
+            ' The cursor is reset after the Using block, once the report form has been shown or
+            ' the report has failed.
+            Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>

@@ -20,6 +20,7 @@ Public Class UploadModule
             Dim dt, dt3 As DataTable
             Dim C, CEmpName, CBU, C1, F, CFINYear, x As String
             Dim pcnt, p1cnt, impcnt As Integer
+            Dim tran As SqlTransaction
 
             ds = New DataSet
             da = New SqlDataAdapter
@@ -43,31 +44,33 @@ Public Class UploadModule
             ' below.
             C = Strings.Right(path, 1)
 
-            C1 = sr.ReadLine
-            Y = C1.Substring(0, 4)
-            M = C1.Substring(4, 2)
-            Dim d As New DataSet1
-            Dim da10 As New SqlDataAdapter
-            Cmd = New SqlCommand("SELECT    * FROM         NPS WHERE     (PYear = @Year) AND (PMonth = @Month) AND (FileName = @FileName)", con)
-            Cmd.CommandType = CommandType.Text
-            Cmd.Parameters.Add(New SqlParameter("year", Y))
-            Cmd.Parameters.Add(New SqlParameter("month", M))
-            Cmd.Parameters.Add(New SqlParameter("filename", C))
-            da10.SelectCommand = Cmd
-            da10.Fill(d)
-            Dim l1 As Integer = d.Tables(0).Rows.Count
-            ' The duplicate check uses the year and month from the first line only. Any NPS row
-            ' already holding that year, month and file character stops the import before anything
-            ' is written.
-            If l1 >= 1 Then
-                MsgBox("Data From This File Has Been Saved")
-                sr.Close()
-                con.Close()
-                Exit Sub
-            End If
-
             Try
+                C1 = sr.ReadLine
+                Y = C1.Substring(0, 4)
+                M = C1.Substring(4, 2)
+                Dim d As New DataSet1
+                Dim da10 As New SqlDataAdapter
+                Cmd = New SqlCommand("SELECT    * FROM         NPS WHERE     (PYear = @Year) AND (PMonth = @Month) AND (FileName = @FileName)", con)
+                Cmd.CommandType = CommandType.Text
+                Cmd.Parameters.Add(New SqlParameter("year", Y))
+                Cmd.Parameters.Add(New SqlParameter("month", M))
+                Cmd.Parameters.Add(New SqlParameter("filename", C))
+                da10.SelectCommand = Cmd
+                da10.Fill(d)
+                Dim l1 As Integer = d.Tables(0).Rows.Count
+                ' The duplicate check uses the year and month from the first line only. Any NPS row
+                ' already holding that year, month and file character stops the import before anything
+                ' is written.
+                If l1 >= 1 Then
+                    MsgBox("Data From This File Has Been Saved")
+                    sr.Close()
+                    con.Close()
+                    Exit Sub
+                End If
 
+                ' The whole file is saved in one transaction, so a line that fails leaves
+                ' nothing of it saved and the corrected file can be imported again.
+                tran = con.BeginTransaction()
                 ' The length of the first line picks the layout: 76, 71 or 81 characters. Every
                 ' later line is read with the same offsets, whatever its own length.
                 If Len(C1) = 76 Then
@@ -75,6 +78,7 @@ Public Class UploadModule
                         ' An empty line ends the import at that point and shows the totals. Lines
                         ' after it are not read.
                         If C1 = "" Then
+                            tran.Commit()
                             MsgBox(pcnt & " Records Saved")
                             MsgBox(impcnt & " new Employees Added")
                             Exit Sub
@@ -107,10 +111,9 @@ Public Class UploadModule
                             If Trim(C1.Substring(66, 5)) = "" Then : RA1 = 0 : Else : RA1 = Trim(C1.Substring(66, 5)) : End If
                             If Trim(C1.Substring(71, 5)) = "" Then : RENP = 0 : Else : RENP = Trim(C1.Substring(71, 5)) : End If
 
-                            ' Each insert begins and commits its own transaction. Rows from
-                            ' earlier lines stay saved when a later line fails or the loop stops
-                            ' early.
-                            Cmd = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,FINYEAR) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con)
+                            ' Each insert runs inside the file's transaction, which is committed
+                            ' once the loop ends or stops at an empty line.
+                            Cmd = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,FINYEAR) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con, tran)
                             Cmd.CommandType = CommandType.Text
                             Cmd.Parameters.Add(New SqlParameter("@YEAR", Y))
                             Cmd.Parameters.Add(New SqlParameter("@MONTH", M))
@@ -131,7 +134,7 @@ Public Class UploadModule
 
                             Dim ds1 As New DataSet1
                             Dim da4 As New SqlDataAdapter
-                            Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con)
+                            Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con, tran)
                             cmd4.CommandType = CommandType.Text
                             cmd4.Parameters.Add(New SqlParameter("nps", F))
                             da4.SelectCommand = cmd4
@@ -149,7 +152,7 @@ Public Class UploadModule
                                 ' New subscribers from the 76 layout get Cur_Stat '0' and Remark
                                 ' 'N/A'. The 71 and 81 layouts insert only the name and NPS
                                 ' number.
-                                Cmd = New SqlCommand("begin tran t2 INSERT INTO EmpDetail     (Emp_Name, [NPS Number], Cur_Stat, Remark) VALUES     (@Empname,@npsnumber, N'0', N'N/A') commit tran t2", con)
+                                Cmd = New SqlCommand("begin tran t2 INSERT INTO EmpDetail     (Emp_Name, [NPS Number], Cur_Stat, Remark) VALUES     (@Empname,@npsnumber, N'0', N'N/A') commit tran t2", con, tran)
                                 Cmd.CommandType = CommandType.Text
                                 Cmd.Parameters.Add(New SqlParameter("@empname", CEmpName))
                                 Cmd.Parameters.Add(New SqlParameter("@npsnumber", F))
@@ -164,6 +167,7 @@ Public Class UploadModule
                         C1 = sr.ReadLine
 
                     Loop Until C1 Is Nothing
+                    tran.Commit()
                     sr.Close()
 
                     MsgBox(pcnt & " Records Saved")
@@ -173,6 +177,7 @@ Public Class UploadModule
                 ElseIf Len(C1) = 71 Then
                     Do
                         If C1 = "" Then
+                            tran.Commit()
                             MsgBox(pcnt & " Records Saved")
                             MsgBox(impcnt & " new Employees Added")
                             Exit Sub
@@ -196,7 +201,7 @@ Public Class UploadModule
                             If Trim(C1.Substring(61, 5)) = "" Then : PDA = 0 : Else : PDA = Trim(C1.Substring(61, 5)) : End If
                             If Trim(C1.Substring(66, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(C1.Substring(66, 5)) : End If
 
-                            Cmd1 = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,finyear) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con)
+                            Cmd1 = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,finyear) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con, tran)
                             Cmd1.CommandType = CommandType.Text
                             Cmd1.Parameters.Add(New SqlParameter("@YEAR", Y))
                             Cmd1.Parameters.Add(New SqlParameter("@MONTH", M))
@@ -216,7 +221,7 @@ Public Class UploadModule
 
                             Dim ds4 As New DataSet1
                             Dim da4 As New SqlDataAdapter
-                            Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con)
+                            Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con, tran)
 
                             cmd4.CommandType = CommandType.Text
                             cmd4.Parameters.Add(New SqlParameter("nps", F))
@@ -229,7 +234,7 @@ Public Class UploadModule
                             Else
                                 ' Only the name and NPS number are written here, unlike the 76
                                 ' layout, which also sets Cur_Stat and Remark.
-                                Cmd1 = New SqlCommand("begin tran t1 INSERT INTO EmpDetail (Emp_Name, [NPS Number]) VALUES  (@Empname,@npsnumber) commit tran t1", con)
+                                Cmd1 = New SqlCommand("begin tran t1 INSERT INTO EmpDetail (Emp_Name, [NPS Number]) VALUES  (@Empname,@npsnumber) commit tran t1", con, tran)
                                 Cmd1.CommandType = CommandType.Text
                                 Cmd1.Parameters.Add(New SqlParameter("@empname", CEmpName))
                                 Cmd1.Parameters.Add(New SqlParameter("@npsnumber", F))
@@ -242,6 +247,7 @@ Public Class UploadModule
 
                         C1 = sr.ReadLine
                     Loop Until C1 Is Nothing
+                    tran.Commit()
                     sr.Close()
                     MsgBox(pcnt & " Records Saved")
                     MsgBox(impcnt & " new Employees Added")
@@ -249,6 +255,7 @@ Public Class UploadModule
                 ElseIf Len(C1) = 81 Then
                     Do
                         If C1 = "" Then
+                            tran.Commit()
                             MsgBox(pcnt & " Records Saved")
                             MsgBox(impcnt & " new Employees Added")
                             Exit Sub
@@ -272,7 +279,7 @@ Public Class UploadModule
                             If Trim(C1.Substring(66, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(C1.Substring(66, 5)) : End If
                             If Trim(C1.Substring(71, 5)) = "" Then : RA1 = 0 : Else : RA1 = Trim(C1.Substring(71, 5)) : End If
                             If Trim(C1.Substring(76, 5)) = "" Then : RENP = 0 : Else : RENP = Trim(C1.Substring(76, 5)) : End If
-                            Cmd1 = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,finyear) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con)
+                            Cmd1 = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,finyear) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con, tran)
                             Cmd1.CommandType = CommandType.Text
                             Cmd1.Parameters.Add(New SqlParameter("@YEAR", Y))
                             Cmd1.Parameters.Add(New SqlParameter("@MONTH", M))
@@ -292,7 +299,7 @@ Public Class UploadModule
 
                             Dim ds4 As New DataSet1
                             Dim da4 As New SqlDataAdapter
-                            Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con)
+                            Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con, tran)
 
                             cmd4.CommandType = CommandType.Text
                             cmd4.Parameters.Add(New SqlParameter("nps", F))
@@ -302,7 +309,7 @@ Public Class UploadModule
                             If l4 >= 1 Then
                                 pcnt = pcnt + 1
                             Else
-                                Cmd1 = New SqlCommand("begin tran t1 INSERT INTO EmpDetail (Emp_Name, [NPS Number]) VALUES  (@Empname,@npsnumber) commit tran t1", con)
+                                Cmd1 = New SqlCommand("begin tran t1 INSERT INTO EmpDetail (Emp_Name, [NPS Number]) VALUES  (@Empname,@npsnumber) commit tran t1", con, tran)
                                 Cmd1.CommandType = CommandType.Text
                                 Cmd1.Parameters.Add(New SqlParameter("@empname", CEmpName))
                                 Cmd1.Parameters.Add(New SqlParameter("@npsnumber", F))
@@ -315,6 +322,7 @@ Public Class UploadModule
 
                         C1 = sr.ReadLine
                     Loop Until C1 Is Nothing
+                    tran.Commit()
                     sr.Close()
                     ' Only this layout closes the connection here. The Using block closes it for
                     ' the other two.
@@ -329,9 +337,11 @@ Public Class UploadModule
                 End If
 
             Catch ex As Exception
-                ' Any failure during the import only shows its message. Rows inserted before the
-                ' failure remain in NPS and EmpDetail.
+                ' Any failure during the import shows its message. Rows inserted before the
+                ' failure are rolled back with the transaction when the connection closes.
                 MsgBox(ex.Message)
+            Finally
+                sr.Close()
             End Try
         End Using
 

@@ -9,14 +9,15 @@ Public Class frmDatatouploadfornsdl
             Using conection As New SqlConnection(ServerAdd)
                 conection.Open()
                 ' The check gets the grid to work on. Any count of 1 or more stops here, before
-                ' the monthly procedure runs, so Show Report stays hidden and the grid keeps what
-                ' the check left in it.
+                ' the monthly procedure runs, so Show Report and Save stay hidden and the grid
+                ' keeps what the check left in it.
                 Dim r As Integer = CheckMorethenOneRecord(GListBox, pMonth, pYear)
                 TextBox1.Text = r
                 If r >= 1 Then
                     GListBox.AutoResizeColumns()
                     MsgBox("Correct Dual Month Entry")
                     Button2.Visible = False
+                    Button3.Visible = False
                     Exit Sub
                 End If
 
@@ -90,6 +91,7 @@ Public Class frmDatatouploadfornsdl
          
         Catch ex As Exception
             MsgBox(ex.Message)
+            Me.Cursor = Cursors.Default
         End Try
  
     End Sub
@@ -171,6 +173,7 @@ Public Class frmDatatouploadfornsdl
             Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.Message)
+            Cursor = Cursors.Default
         End Try
     End Sub
 

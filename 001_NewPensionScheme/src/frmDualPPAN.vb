@@ -6,21 +6,22 @@ Public Class frmDualPPAN
     Dim r As Integer
     Private Sub frmDualPPAN_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim conn As New SqlClient.SqlConnection
-            conn.ConnectionString = ServerAdd()
-            Dim DS As New DataSet
-            Dim DA As New SqlDataAdapter
-            conn.Open()
-            Dim cmd As New SqlCommand
-            cmd.Connection = conn
-            cmd.CommandText = "spDualPPAN"
-            cmd.CommandType = CommandType.StoredProcedure
-            DA.SelectCommand = cmd
-            DA.Fill(DS)
-            GListBox.DataSource = DS.Tables(0)
-            Me.GListBox.AutoResizeColumns()
-            Me.TextBox1.Text = "Total No Of Records are " & DS.Tables(0).Rows.Count
-            conn.Close()
+            Using conn As New SqlClient.SqlConnection
+                conn.ConnectionString = ServerAdd()
+                Dim DS As New DataSet
+                Dim DA As New SqlDataAdapter
+                conn.Open()
+                Dim cmd As New SqlCommand
+                cmd.Connection = conn
+                cmd.CommandText = "spDualPPAN"
+                cmd.CommandType = CommandType.StoredProcedure
+                DA.SelectCommand = cmd
+                DA.Fill(DS)
+                GListBox.DataSource = DS.Tables(0)
+                Me.GListBox.AutoResizeColumns()
+                Me.TextBox1.Text = "Total No Of Records are " & DS.Tables(0).Rows.Count
+                conn.Close()
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -70,6 +71,7 @@ Public Class frmDualPPAN
             Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.Message)
+            Cursor = Cursors.Default
         End Try
     End Sub
 

@@ -80,8 +80,8 @@ Public Class frmEmployeeAtGlance
                     cmd.CommandType = CommandType.StoredProcedure
                     da.SelectCommand = cmd
                     da.Fill(ds)
-                    ComboBox3.DataSource = ds.Tables(0)
                     ComboBox3.DisplayMember = "PRAN"
+                    ComboBox3.DataSource = ds.Tables(0)
                     con.Close()
                 End Using
                 ComboBox3.Enabled = True
@@ -157,8 +157,8 @@ Public Class frmEmployeeAtGlance
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' The catch below is empty, so failures show no message. If the second procedure fails,
-        ' GListBox shows the new account while DataGridView4 still shows the previous one.
+        ' A failure shows its message. If the second procedure fails, GListBox shows the new
+        ' account while DataGridView4 still shows the previous one.
         Try
 
             Using con As New SqlClient.SqlConnection(ServerAdd)
@@ -185,7 +185,7 @@ Public Class frmEmployeeAtGlance
             End Using
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -20,6 +20,7 @@ Public Class frmMonthYear
                     Dim UpdateCommand As SqlClient.SqlCommand
                     Dim UpdateCommand1 As SqlClient.SqlCommand
                     Dim UpdateCommand2 As SqlClient.SqlCommand
+                    Dim tran As SqlTransaction
                     conn.Open()
                     fRow = DateTimePicker1.Value.Month
                     ReportMonth1 = DateTimePicker1.Value.Year
@@ -51,9 +52,12 @@ Public Class frmMonthYear
                         Exit Sub
                     End If
 
+                    ' Everything below up to the message is one transaction: a step that fails
+                    ' leaves the month unsaved, and it can be imported again.
+                    tran = conn.BeginTransaction()
                     ' The staging table is emptied first so rows left by an earlier failed run are
                     ' not posted again.
-                    Dim commnd As New SqlClient.SqlCommand("delete from npsreporttemp", conn)
+                    Dim commnd As New SqlClient.SqlCommand("delete from npsreporttemp", conn, tran)
                     commnd.CommandType = CommandType.Text
                     commnd.ExecuteNonQuery()
 
@@ -61,17 +65,16 @@ Public Class frmMonthYear
                     ' FIRSTROW = 2 skips the header line, fields split on '|', and rows end at a
                     ' bare line feed.
                     sqlQuery = "bulk insert npsreporttemp  from '" & pPathName.Replace("'", "''") & "' with (FIRSTROW = 2,Fieldterminator='|',rowterminator='0x0a')"
-                    InsertCommand = New SqlClient.SqlCommand(sqlQuery, conn)
+                    InsertCommand = New SqlClient.SqlCommand(sqlQuery, conn, tran)
                     InsertCommand.CommandType = CommandType.Text
                     InsertCommand.ExecuteNonQuery()
 
                     ' This insert has no column list, so NpsReport's column order must match this
-                    ' select list. Each statement commits on its own. Once this insert succeeds,
-                    ' the check above refuses the month even if a later step fails.
+                    ' select list.
                     sqlQuery = "insert into NpsReport " & _
                                "select  BU, EMPNO, EMPNAME, PENSIONACCNO, DDONO, PRANNO, BASIC, DA, NPS, NPSA, CO6NUMBER, CO6DATE, CO7NUMBER, CO7DATE, BATCHID, BOOKDATE," & _
                                fRow & "," & ReportMonth1 & ",@PAO from NpsReporttemp"
-                    UpdateCommand = New SqlClient.SqlCommand(sqlQuery, conn)
+                    UpdateCommand = New SqlClient.SqlCommand(sqlQuery, conn, tran)
                     UpdateCommand.CommandType = CommandType.Text
                     ' A null pPAO is stored as an empty string.
                     UpdateCommand.Parameters.AddWithValue("@PAO", If(pPAO, ""))
@@ -88,7 +91,7 @@ Public Class frmMonthYear
                                 " FROM         NpsReport " & _
                                 " WHERE     Year = " & ReportMonth1 & " AND Month =" & fRow & " AND (BU IN  " & _
                                 "  (SELECT     BillUnit  FROM          BillUnit))"
-                        UpdateCommand1 = New SqlClient.SqlCommand(sqlQuery, conn)
+                        UpdateCommand1 = New SqlClient.SqlCommand(sqlQuery, conn, tran)
                         UpdateCommand1.CommandType = CommandType.Text
                         UpdateCommand1.Parameters.AddWithValue("@PAO", If(pPAO, ""))
                         UpdateCommand1.ExecuteNonQuery()
@@ -102,7 +105,7 @@ Public Class frmMonthYear
                             " WHERE     (NPSA > 0) AND Year = " & ReportMonth1 & " AND Month =" & fRow & _
                              " AND (BU IN " & _
                              " (SELECT     BillUnit  FROM          BillUnit))"
-                        UpdateCommand2 = New SqlClient.SqlCommand(sqlQuery1, conn)
+                        UpdateCommand2 = New SqlClient.SqlCommand(sqlQuery1, conn, tran)
                         UpdateCommand2.CommandType = CommandType.Text
                         UpdateCommand2.Parameters.AddWithValue("@PAO", If(pPAO, ""))
                         UpdateCommand2.ExecuteNonQuery()
@@ -113,7 +116,7 @@ Public Class frmMonthYear
                                 FinYear & "' AS FINYR, '' AS REMARK, null AS TBL,null as updt, @PAO as PAO " & _
                                 " FROM         NpsReport " & _
                                 " WHERE     Year = " & ReportMonth1 & " AND Month =" & fRow
-                        UpdateCommand1 = New SqlClient.SqlCommand(sqlQuery, conn)
+                        UpdateCommand1 = New SqlClient.SqlCommand(sqlQuery, conn, tran)
                         UpdateCommand1.CommandType = CommandType.Text
                         UpdateCommand1.Parameters.AddWithValue("@PAO", If(pPAO, ""))
                         UpdateCommand1.ExecuteNonQuery()
@@ -123,7 +126,7 @@ Public Class frmMonthYear
                             FinYear & "' AS FINYR, 'Arrear By IPAS' AS REMARK, null AS TBL,null as updt, @PAO as PAO " & _
                             " FROM         NpsReport " & _
                             " WHERE     (NPSA > 0) AND Year = " & ReportMonth1 & " AND Month =" & fRow
-                        UpdateCommand2 = New SqlClient.SqlCommand(sqlQuery1, conn)
+                        UpdateCommand2 = New SqlClient.SqlCommand(sqlQuery1, conn, tran)
                         UpdateCommand2.CommandType = CommandType.Text
                         UpdateCommand2.Parameters.AddWithValue("@PAO", If(pPAO, ""))
                         UpdateCommand2.ExecuteNonQuery()
@@ -137,7 +140,7 @@ Public Class frmMonthYear
                                   "  HAVING      (EmpDetail_1.[NPS Number] IS NULL) AND (NPS.NpsNumber LIKE '2%')" & _
                                   "  ORDER BY EmpDetail_1.[NPS Number] "
 
-                    Dim icommand As New SqlClient.SqlCommand(sqlQuery, conn)
+                    Dim icommand As New SqlClient.SqlCommand(sqlQuery, conn, tran)
                     icommand.CommandType = CommandType.Text
                     icommand.Parameters.AddWithValue("@PAO", If(pPAO, ""))
                     icommand.ExecuteNonQuery()
@@ -145,13 +148,14 @@ Public Class frmMonthYear
                     ' This drops NPS rows with a zero amount for this month, such as regular
                     ' entries whose NPS was 0.
                     sqlQuery = " DELETE FROM NPS WHERE   amt = 0 AND PYear =" & ReportMonth1 & " AND PMonth = " & fRow
-                    Dim uCommand As New SqlClient.SqlCommand(sqlQuery, conn)
+                    Dim uCommand As New SqlClient.SqlCommand(sqlQuery, conn, tran)
                     uCommand.CommandType = CommandType.Text
                     uCommand.ExecuteNonQuery()
+                    tran.Commit()
 
                     MsgBox("Data Uploaded")
-                    ' Staging is emptied again only on success. After a failure it keeps its rows
-                    ' until the next run clears it.
+                    ' Staging is emptied again only on success. After a failure the transaction is
+                    ' rolled back when the connection closes, staging included.
                     commnd = New SqlClient.SqlCommand("delete from npsreporttemp", conn)
                     commnd.CommandType = CommandType.Text
                     commnd.ExecuteNonQuery()

@@ -94,6 +94,7 @@ Public Class frmPRANNOTALOTTED
                 Cmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", pPPAN))
                 Da.SelectCommand = Cmd
                 Da.Fill(Ds)
+                pDOJ = Ds.Tables(0).Rows(0).Item(2)
                 Con.Close()
             End Using
             Dim frm As New frmPPANWiseLedger
@@ -184,7 +185,9 @@ Public Class frmPRANNOTALOTTED
                     End If
                 End Using
             Catch ex As Exception
+                ' Without the duplicate check the update does not go ahead.
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
             ans = MsgBox("Save Data which detail as below " & vbCrLf & PPAN & vbCrLf & NAME & vbCrLf & oldPAN & vbCrLf & pRANNUMBER & vbCrLf & nIs, MsgBoxStyle.YesNo)
             ' ans holds the text "6" when Yes is chosen, because MsgBoxResult.Yes converts to its

@@ -162,9 +162,7 @@ Module publicVariables
                 adp.Fill(ds)
 
                 ' Only row 0 is read, using columns 2, 3 and 4 in that order. If the result is
-                ' empty, or a column is null, the error is caught below. In that case fields not
-                ' yet assigned keep their earlier values. For example, pDOJ may be updated while
-                ' pName and pPRAN are not.
+                ' empty, or a column is null, the error is caught below.
                 pDOJ = ds.Tables(0).Rows(0).Item(2)
 
                 pName = ds.Tables(0).Rows(0).Item(3)
@@ -176,10 +174,12 @@ Module publicVariables
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            ' No value of an earlier subscriber is left behind, and 1 tells of the failure.
+            pDOJ = "" : pName = "" : pPRAN = ""
+            Return 1
 
         End Try
-        ' The function returns 0 whether or not the lookup succeeded, so callers cannot use the
-        ' return value to detect failure.
+        ' 0 when the lookup succeeded.
         SearchPPANWiseDetail = 0
     End Function
     Public Function AddSubscriber(ByVal PPAN As String, ByVal EmpName As String, ByVal PRAN As String)

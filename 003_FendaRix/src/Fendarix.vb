@@ -304,9 +304,9 @@ Public Class Fendarix
 
 #Region "Import Excel FIle select Database"
     Function ImportFromExcelFile(ByVal db As String, ByVal DataPath As String)
+        'destination database
+        Dim CNN As New ADODB.Connection
         Try
-            'destination database
-            Dim CNN As New ADODB.Connection
             Dim Strsource As String
             Dim recAffected As Long
             Dim sMessage As String
@@ -327,13 +327,15 @@ Public Class Fendarix
             Dim sr As New StreamReader(filepath)
             Dim IPAddress As String
             IPAddress = sr.ReadLine()
+            sr.Close()
 
             CNN.Open("Provider=SQLOLEDB;Data Source=" & IPAddress & ";Initial Catalog=" & db & ";User ID=sa;Password=" & Passwd & ";")
 
             'source Excel file & sheet
             'column names exist in the first row of the source
             'and the destination table already has its columns
-            Strsource = "insert INTO " & Table & " select * FROM OPENROWSET('Microsoft.Jet.OLEDB.4.0', 'Excel 8.0;Database=" & Replace(DataPath & ExcelFile, "'", "''") & ".xls ', 'SELECT * FROM [" & Replace(ExcelsheetName, "'", "''''") & "$]')"
+            ' The table name is bracket-quoted with "]" doubled, so it stays one name.
+            Strsource = "insert INTO [" & Replace(Table, "]", "]]") & "] select * FROM OPENROWSET('Microsoft.Jet.OLEDB.4.0', 'Excel 8.0;Database=" & Replace(DataPath & ExcelFile, "'", "''") & ".xls ', 'SELECT * FROM [" & Replace(ExcelsheetName, "'", "''''") & "$]')"
             Debug.Print(Strsource)
             CNN.Execute(Strsource, recAffected)
 
@@ -342,6 +344,8 @@ Public Class Fendarix
             CNN.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' 1 is adStateOpen: a connection opened before the failure is closed too.
+            If CNN.State = 1 Then CNN.Close()
         End Try
         Return 0
     End Function

@@ -25,4 +25,11 @@ Public Class Connection
     Public Sub Close()
         Cn.Close()
     End Sub
+
+    ''' <summary>1 (adStateOpen) while open, else 0 (adStateClosed).</summary>
+    Public ReadOnly Property State As Integer
+        Get
+            Return If(Cn IsNot Nothing AndAlso Cn.State = ConnectionState.Open, 1, 0)
+        End Get
+    End Property
 End Class

@@ -53,7 +53,8 @@ Public Class Workbook
         End Get
     End Property
 
-    Public Sub SaveAs(ByVal Filename As String)
+    ''' <summary>Every file format is written as the same tab-separated text.</summary>
+    Public Sub SaveAs(ByVal Filename As String, Optional ByVal FileFormat As Object = Nothing)
         ActiveSheet.SaveAs(Filename)
     End Sub
 
@@ -145,3 +146,8 @@ Public Class Font
     Public Property FontStyle As Object
     Public Property Size As Object
 End Class
+
+Public Enum XlFileFormat
+    xlOpenXMLWorkbook = 51
+    xlExcel8 = 56
+End Enum

@@ -15,6 +15,9 @@ Module SqlServer
     Class Session
         Public Db As String, LoginDb As String
         Public PacketSize As Integer = 4096
+        ' The open transaction of SqlConnection.BeginTransaction; it spans the shared SQLite
+        ' connection of its database, so it takes in whatever runs there until it ends.
+        Public Tran As Mono.Data.Sqlite.SqliteTransaction
     End Class
 
     Sub Main(ByVal args() As String)
@@ -49,12 +52,17 @@ Module SqlServer
                             If (status And &H18) <> 0 Then ses.Db = ses.LoginDb
                             Request(type, msg, ses, w)
                         Case &H6 : w.Done(&HFD, &H20, 0, 0)
+                        Case &HE : Transaction(msg, ses, w)
                     End Select
                 End SyncLock
                 Send(s, w.ToArray(), ses.PacketSize)
             Loop
         Catch ex As Exception
         Finally
+            ' A client gone in a transaction loses it, as on SQL Server.
+            SyncLock Gate
+                If ses.Tran IsNot Nothing Then ses.Tran.Rollback()
+            End SyncLock
             client.Close()
         End Try
     End Sub
@@ -121,6 +129,23 @@ Module SqlServer
         ack.Bytes(15, 0, 7, &HD0)
         w.Token(&HAD, ack)
         w.EnvChange(4, ses.PacketSize.ToString, "4096")
+        w.Done(&HFD, 0, 0, 0)
+    End Sub
+
+    ' Transaction manager request (14): begin (5), commit (7) or rollback (8) of the session's
+    ' transaction, answered with the ENVCHANGE (8, 9 or 10) that carries its descriptor.
+    Private Sub Transaction(ByVal m() As Byte, ByVal ses As Session, ByVal w As TdsWriter)
+        Dim kind As Integer = BitConverter.ToUInt16(m, BitConverter.ToInt32(m, 0))
+        Dim e As New TdsWriter
+        If kind = 5 Then
+            ses.Tran = Engine.Conn(ses.Db).BeginTransaction()
+            e.Bytes(8, 8) : e.I64(1) : e.B(0)
+        Else
+            If kind = 7 Then ses.Tran.Commit() Else If ses.Tran IsNot Nothing Then ses.Tran.Rollback()
+            ses.Tran = Nothing
+            e.Bytes(If(kind = 7, 9, 10), 0, 8) : e.I64(1)
+        End If
+        w.Token(&HE3, e)
         w.Done(&HFD, 0, 0, 0)
     End Sub
 
