@@ -1,13 +1,7 @@
 Imports System.IO
 Imports System.Data
-Imports System.Data.SqlClient
 Imports Microsoft.Office.Interop
-Imports System.Math
 Imports System.Windows.Forms
-Imports System.Runtime.Serialization.Formatters.Binary
-Imports Microsoft.Win32
-Imports System.Net.Mail
-Imports System.Runtime.InteropServices
 Imports Microsoft.VisualBasic
 Public Class Fendarix
 
@@ -60,9 +54,9 @@ Public Class Fendarix
         End If
         Dim xcelApp As New Excel.Application
         Dim missing As Object = System.Reflection.Missing.Value
-        Dim xcelAppWorkBooks As Excel.Workbook
-        xcelAppWorkBooks = xcelApp.Workbooks.Add(missing)
-        Dim sheet1 As Excel.Worksheet = CType(xcelAppWorkBooks.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
+        Dim xcelAppWorkBook As Excel.Workbook
+        xcelAppWorkBook = xcelApp.Workbooks.Add(missing)
+        Dim sheet1 As Excel.Worksheet = CType(xcelAppWorkBook.Sheets("sheet1"), Excel.Worksheet)
         Dim I As Integer
         Dim J As Integer
         Dim K As Integer
@@ -76,10 +70,10 @@ Public Class Fendarix
             Next
         Next
         sheet1.SaveAs(ExlFileName & ".xlsx")
-        xcelAppWorkBooks.Close()
+        xcelAppWorkBook.Close()
         xcelApp.Quit()
         releaseObject2007(xcelApp)
-        releaseObject2007(xcelAppWorkBooks)
+        releaseObject2007(xcelAppWorkBook)
 
         releaseObject2007(sheet1)
         MsgBox("You can find the file " & ExlFileName & ".xlsx")
@@ -188,7 +182,6 @@ Public Class Fendarix
             Dim path As String
             path = ExlFileName & ".xls"
 
-            Dim fileIsClosed As Boolean = False
             Try
                 Dim aFile = System.IO.File.OpenWrite(path)
                 'File or directory was successfully opened 
@@ -196,7 +189,6 @@ Public Class Fendarix
 
             Catch ex As Exception
                 'File or directory is not opened
-                fileIsClosed = False
             End Try
 
             If System.IO.File.Exists(path) Then
@@ -309,9 +301,8 @@ Public Class Fendarix
         Try
             Dim Strsource As String
             Dim recAffected As Long
-            Dim sMessage As String
-            Dim cRyn As String = MsgBox("Sure Data is in Proper Folder", vbOKCancel + vbInformation)
-            If cRyn = 2 Then
+            Dim answer As MsgBoxResult = MsgBox("Sure Data is in Proper Folder", vbOKCancel + vbInformation)
+            If answer = MsgBoxResult.Cancel Then
                 Return 0
             End If
             Dim Table As String
@@ -339,8 +330,7 @@ Public Class Fendarix
             Debug.Print(Strsource)
             CNN.Execute(Strsource, recAffected)
 
-            sMessage = "Records affected: " & recAffected
-            MsgBox(sMessage)
+            MsgBox("Records affected: " & recAffected)
             CNN.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
