@@ -1,4 +1,3 @@
-Imports System.String
 Imports Microsoft.VisualBasic
 
 Public Class PensionReg
