@@ -2,10 +2,9 @@ Imports System.Data.SqlClient
 Module DATABASEModule
 
     Public Function ServerAdd() As String
-        Dim DB As New Database1.ConnectServer
-        DB.SetDataBaseName(publicVariables.DB)
-        Dim Serverpath As String = DB.ServerAdd
-        Return Serverpath
+        Dim server As New Database1.ConnectServer
+        server.SetDataBaseName(DB)
+        Return server.ServerAdd
     End Function
     Sub ExporttoExcel(ByVal DataGridView1 As DataGridView, ByVal fileName As String)
 
@@ -24,21 +23,19 @@ Module DATABASEModule
             End If
         Next
         Dim drRowValue As DataRow
-        Dim x As String = ""
-        Dim inc As Integer = -1
+        Dim dataColIdx As Integer = -1
         For RowIdx As Integer = 0 To DataGridView1.RowCount - 1
             drRowValue = oDS.Tables(0).NewRow
             For ColIdx As Integer = 0 To DataGridView1.Columns.Count - 1
 
                 If DataGridView1.Columns(ColIdx).Visible = True Then
-                    inc = inc + 1
-                    ' inc maps a grid column to its DataTable column; both loops skip hidden
-                    ' columns in the same order, so the nth visible grid column fills DataTable
-                    ' column n. It is reset after each row.
-                    drRowValue(inc) = DataGridView1.Rows(RowIdx).Cells(ColIdx).Value
+                    dataColIdx = dataColIdx + 1
+                    ' Both loops skip hidden columns, so the nth visible grid column fills
+                    ' DataTable column n.
+                    drRowValue(dataColIdx) = DataGridView1.Rows(RowIdx).Cells(ColIdx).Value
                 End If
             Next
-            inc = -1
+            dataColIdx = -1
             oDS.Tables(0).Rows.Add(drRowValue)
         Next
         Dim xl As New Microsoft.Office.Interop.Excel.Application
@@ -99,7 +96,6 @@ Module DATABASEModule
 
         Dim strFileName As String = save.FileName
 
-        Dim blnFileOpen As Boolean = False
         ' If the chosen file cannot be opened for writing, the export stops here with the reason,
         ' without saving.
         Try
@@ -112,7 +108,6 @@ Module DATABASEModule
 
             MsgBox(ex.Message)
             xl.Quit()
-            blnFileOpen = False
             Return
         End Try
         ' The existing file is removed first so SaveAs writes to a fresh path.
@@ -154,8 +149,6 @@ Module DATABASEModule
         End Try
         Try
             Using cn As New SqlConnection(ServerAdd)
-                Dim ds As New DataSet
-                Dim da As New SqlDataAdapter
                 cn.Open()
                 Dim dbName As String = Replace(publicVariables.pPAO, "]", "]]")
                 ' The batch first switches to the database, as the first batch does, so the shrinks
@@ -197,8 +190,6 @@ Module DATABASEModule
         ' ''---------- Backup database-----
         Try
             Using cn As New SqlConnection(ServerAdd)
-                Dim ds As New DataSet
-                Dim da As New SqlDataAdapter
                 cn.Open()
                 ' The backup is written by the SQL Server process, so the path must be reachable
                 ' from the server. Format starts a new media set in that file.
@@ -218,16 +209,16 @@ Module DATABASEModule
     End Function
 
     Public Function SumofDataGridCell(ByRef DataGridView1 As Object) As String
-        Dim lastItemId As Integer
+        Dim cellIdx As Integer
         Dim total As Decimal = 0
-        Dim Strtotal As String
+        Dim cellValue As String
         Try
-            For lastItemId = 0 To DataGridView1.SelectedCells.Count - 1
+            For cellIdx = 0 To DataGridView1.SelectedCells.Count - 1
                 ' Val reads the leading number, so "12" and "3abc" give 15. A text-only cell adds
                 ' 0, and a value like "7.5" adds 7.5.
-                Strtotal = Val(DataGridView1.SelectedCells(lastItemId).FormattedValue.ToString)
-                If Strtotal.Length <> 0 Then
-                    total = total + Decimal.Parse(Strtotal)
+                cellValue = Val(DataGridView1.SelectedCells(cellIdx).FormattedValue.ToString)
+                If cellValue.Length <> 0 Then
+                    total = total + Decimal.Parse(cellValue)
                 End If
             Next
             Return total.ToString

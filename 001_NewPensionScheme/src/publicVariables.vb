@@ -18,6 +18,10 @@ Module publicVariables
 
     Public p1Month As Integer
 
+    ''' <summary>
+    ''' This is state shared across every form. pPPAN is the input to SearchPPANWiseDetail, and
+    ''' pDOJ, pName and pPRAN are its outputs.
+    ''' </summary>
     Public pPPAN As String
 
     Public pName As String
@@ -36,10 +40,6 @@ Module publicVariables
 
     Public pRegUser As String
 
-    ''' <summary>
-    ''' This is state shared across every form. pPPAN is the input to SearchPPANWiseDetail, and
-    ''' pDOJ, pName and pPRAN are its outputs.
-    ''' </summary>
     Public US As New PensionReg.PensionReg
 
     Public pCopyright As String
@@ -76,16 +76,13 @@ Module publicVariables
             Dim comd As New SqlClient.SqlCommand
             conn.Open()
             comd.CommandText = "spConvertTotext"
-            ' The value 4 is CommandType.StoredProcedure.
-            comd.CommandType = 4
+            comd.CommandType = CommandType.StoredProcedure
             comd.Connection = conn
             comd.Parameters.Add("@QRY", SqlDbType.NVarChar).Value = """" & Query & """"
             comd.Parameters.Add("@OUTF", SqlDbType.NVarChar).Value = " -E -o" & TxtFileNamewithExt & " "
             comd.ExecuteNonQuery()
             conn.Close()
 
-            ' The function only returns 0. Any connection or procedure error is raised to the
-            ' caller, not caught here.
             ExportToText = 0
 
         End Using
@@ -94,8 +91,6 @@ Module publicVariables
     Public Function AddBillUnit(ByVal BillUnit As String, ByVal DDOCode As String, ByVal Dept As String)
 
         Using conn As New SqlClient.SqlConnection(ServerAdd)
-            Dim ds As New DataSet
-            Dim adp As New SqlClient.SqlDataAdapter
             Dim comd As SqlClient.SqlCommand
             conn.Open()
             comd = New SqlClient.SqlCommand("spInsertBillUnit", conn)
@@ -104,8 +99,6 @@ Module publicVariables
             comd.Parameters.Add("@ddo", SqlDbType.Text).Value = DDOCode
             comd.Parameters.Add("@dept", SqlDbType.Text).Value = Dept
             comd.ExecuteNonQuery()
-            ' This message appears only after the insert completes. A failed insert raises its
-            ' error before reaching this line.
             MsgBox("Bill Unit Saved Successfully")
             conn.Close()
 
@@ -127,10 +120,8 @@ Module publicVariables
                 Dim comd As New SqlClient.SqlCommand
                 conn.Open()
                 comd.CommandText = "spZeroSalary"
-                comd.CommandType = 4
+                comd.CommandType = CommandType.StoredProcedure
                 comd.Connection = conn
-                ' The integer year and month are sent as text. The procedure therefore receives,
-                ' for example, "2015" and "3".
                 comd.Parameters.Add("@Year", SqlDbType.NVarChar).Value = pYear
                 comd.Parameters.Add("@Month", SqlDbType.NVarChar).Value = pMonth
                 adp.SelectCommand = comd
@@ -142,8 +133,6 @@ Module publicVariables
 
         Catch ex As Exception
 
-            ' On failure the message is shown and the function returns Nothing instead of the
-            ' record count text.
             MsgBox(ex.Message)
 
         End Try
@@ -169,7 +158,6 @@ Module publicVariables
                 pPRAN = ds.Tables(0).Rows(0).Item(4)
                 conn.Close()
             End Using
-            SearchPPANWiseDetail = 0
 
         Catch ex As Exception
 
@@ -184,14 +172,11 @@ Module publicVariables
     End Function
     Public Function AddSubscriber(ByVal PPAN As String, ByVal EmpName As String, ByVal PRAN As String)
         Using conn As New SqlClient.SqlConnection(ServerAdd)
-            Dim ds As New DataSet
-            Dim adp As New SqlClient.SqlDataAdapter
             Dim comd As SqlClient.SqlCommand
             conn.Open()
             comd = New SqlClient.SqlCommand("spInsertSubscriber", conn)
             comd.CommandType = CommandType.StoredProcedure
             comd.Parameters.Add("@ppan", SqlDbType.Text).Value = PPAN
-            ' The name is stored in upper case, so "ram kumar" is saved as "RAM KUMAR".
             comd.Parameters.Add("@ename", SqlDbType.Text).Value = UCase(EmpName)
             comd.Parameters.Add("@pran", SqlDbType.Text).Value = PRAN
             comd.ExecuteNonQuery()
@@ -218,7 +203,7 @@ Module publicVariables
 
     End Function
 
-    Public Function BUWiseList(ByVal ListCmb As Object, ByVal BU As String)
+    Public Function BUWiseList(ByVal ListGrid As Object, ByVal BU As String)
         Using conn As New SqlClient.SqlConnection(ServerAdd)
             Dim ds As New DataSet
             Dim adp As New SqlClient.SqlDataAdapter
@@ -230,13 +215,13 @@ Module publicVariables
             adp.SelectCommand = comd
             adp.Fill(ds)
 
-            ListCmb.DataSource = ds.Tables(0)
+            ListGrid.DataSource = ds.Tables(0)
             BUWiseList = "Total No Of Records are " & ds.Tables(0).Rows.Count
             conn.Close()
         End Using
 
     End Function
-    Public Function CheckMorethenOneRecord(ByVal CmbList As Object, ByVal Mnth As Integer, ByVal Yr As Integer)
+    Public Function CheckMorethenOneRecord(ByVal ListGrid As Object, ByVal Mnth As Integer, ByVal Yr As Integer)
         Using conn As New SqlClient.SqlConnection(ServerAdd)
             Dim ds As New DataSet
             Dim adp As New SqlClient.SqlDataAdapter
@@ -251,7 +236,7 @@ Module publicVariables
             ' The grid is rebound and the count returned only when at least one row exists. With
             ' no rows the grid keeps its old source and the function returns Nothing.
             If ds.Tables(0).Rows.Count >= 1 Then
-                CmbList.DataSource = ds.Tables(0)
+                ListGrid.DataSource = ds.Tables(0)
                 CheckMorethenOneRecord = ds.Tables(0).Rows.Count
                 conn.Close()
                 Exit Function
@@ -259,7 +244,7 @@ Module publicVariables
             conn.Close()
         End Using
     End Function
-    Public Function UpdoadDatatoNSDL(ByVal cmblist)
+    Public Function UploadDatatoNSDL(ByVal ListGrid)
         Using conn As New SqlClient.SqlConnection(ServerAdd)
             Dim ds As New DataSet
             Dim adp As New SqlClient.SqlDataAdapter
@@ -273,14 +258,13 @@ Module publicVariables
             comd.Parameters.Add("@MONTH", SqlDbType.Text).Value = pMonth
             adp.SelectCommand = comd
             adp.Fill(ds)
-            cmblist.DataSource = ds.Tables(0)
-            UpdoadDatatoNSDL = "Total No Of Records are " & ds.Tables(0).Rows.Count
+            ListGrid.DataSource = ds.Tables(0)
+            UploadDatatoNSDL = "Total No Of Records are " & ds.Tables(0).Rows.Count
             conn.Close()
         End Using
     End Function
     Public Function ExportToExcel2003(ByVal GridName As DataGridView, ByVal txtFileName As String)
         SriT.ExportToCSV(GridName)
-        ' The function only returns 0. The export itself is done by SriT.ExportToCSV on the grid.
         ExportToExcel2003 = 0
     End Function
 End Module
