@@ -6,7 +6,6 @@ Public Class detailzerosalary
             ' is also passed to the export.
             Me.Text = "Zero Salary For The Month of " & MonthName(pMonth) & " " & pYear
             Me.TextBox1.Text = ZeroSalaryList(Me.GListBox)
-            ' Resize only after filling, so widths fit the loaded data.
             Me.GListBox.AutoResizeColumns()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -14,18 +13,18 @@ Public Class detailzerosalary
     End Sub
 
     Private Sub GListBox_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GListBox.CellContentDoubleClick
-        Dim r11 As DataGridViewRow
-        Dim c11 As DataGridViewCell
-        Dim next1 As frmPPANWiseLedger
+        Dim row As DataGridViewRow
+        Dim ppanCell As DataGridViewCell
+        Dim ledger As frmPPANWiseLedger
         Try
             ' The row comes from r, which RowEnter keeps as the last row entered, not from this
             ' event's arguments.
-            r11 = Me.GListBox.Rows(r)
-            c11 = r11.Cells(0)
-            pPPAN = c11.Value
+            row = Me.GListBox.Rows(r)
+            ppanCell = row.Cells(0)
+            pPPAN = ppanCell.Value
             SearchPPANWiseDetail()
-            next1 = New frmPPANWiseLedger
-            next1.Show()
+            ledger = New frmPPANWiseLedger
+            ledger.Show()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -9,7 +9,7 @@ Public Class frmBillUnitWiseList
 
         ' Only Enter, Backspace and digits get through; every other key is discarded, so typed
         ' bill units stay numeric.
-        If Not Asc(e.KeyChar) = 13 AndAlso Not Asc(e.KeyChar) = 8 AndAlso Not IsNumeric(e.KeyChar) Then
+        If Not e.KeyChar = ControlChars.Cr AndAlso Not e.KeyChar = ControlChars.Back AndAlso Not IsNumeric(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub

@@ -9,7 +9,6 @@ Public Class frmPRANNotmatching
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
-        ' Wait cursor covers the export call.
         Cursor = Cursors.WaitCursor
         ExporttoExcel(GListBox, Text)
         Cursor = Cursors.Default

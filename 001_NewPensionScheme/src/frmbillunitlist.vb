@@ -18,7 +18,6 @@ Public Class frmBillUnitList
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Cursor = Cursors.WaitCursor
-        ' The form caption is passed along with the grid.
         ExporttoExcel(GListBox, Me.Text)
         Cursor = Cursors.Default
     End Sub

@@ -1,10 +1,8 @@
 Imports System.Data.SqlClient
-Imports System.Data.OleDb
 Public Class frmdualpran
 
     Private Sub frmdualpran_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
-            ' Using disposes the connection even when Open or Fill throws.
             Using conn As New SqlClient.SqlConnection(ServerAdd)
                 Dim DS As New DataSet
                 Dim DA As New SqlDataAdapter
@@ -27,7 +25,6 @@ Public Class frmdualpran
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        ' The wait cursor covers only the export call and is restored when ExporttoExcel returns.
         Me.Cursor = Cursors.WaitCursor
         ExporttoExcel(Me.GListBox, Me.Text)
         Me.Cursor = Cursors.Default
