@@ -1,7 +1,4 @@
-Imports CrystalDecisions
 Imports CrystalDecisions.Shared
-Imports CrystalDecisions.CrystalReports
-Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class ReportModule
     Inherits System.Windows.Forms.Form
 
@@ -120,17 +117,15 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub GotoEntryModuleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GotoEntryModuleToolStripMenuItem.Click
-        Dim st As String
-        ' OkCancel (1) plus AbortRetryIgnore (2) gives style 3, which is YesNoCancel. The box
-        ' therefore shows Yes, No and Cancel.
-        st = MsgBox("Are You Want to Close Current session", MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Information)
-        If st = vbCancel Then
+        Dim answer As MsgBoxResult
+        answer = MsgBox("Are You Want to Close Current session", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Information)
+        If answer = vbCancel Then
 
         Else
             UploadModule.Show()
             ' Both Yes and No open UploadModule. Only Yes also closes this screen, and Cancel does
             ' nothing.
-            If st = vbYes Then
+            If answer = vbYes Then
                 Me.Close()
             End If
         End If
@@ -297,8 +292,7 @@ Partial Public Class ReportModule
 
 
         Me.Cursor = Cursors.WaitCursor
-        ' No parameters are sent, so the whole ledger comes back in one result set. On a large
-        ' table the wait cursor stays on until Fill finishes.
+        ' No parameters are sent, so the whole ledger comes back in one result set.
         Dim qledger As String = "spAllLedger"
         Try
             Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
@@ -393,15 +387,13 @@ Partial Public Class ReportModule
     Private Sub ListOfAllEmpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfAllEmpToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
 
-        ' The list is built by the procedure with no input, then shown on legal paper in landscape
-        ' like the other reports.
-        Dim q As String = "spAllEmpListBUWise"
+        Dim qemplist As String = "spAllEmpListBUWise"
         Try
             Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
                 Dim ds As New DataSet
                 Dim da As New SqlClient.SqlDataAdapter
                 cn.Open()
-                Dim Cmd As New SqlClient.SqlCommand(q, cn)
+                Dim Cmd As New SqlClient.SqlCommand(qemplist, cn)
                 Cmd.CommandType = CommandType.StoredProcedure
                 da.SelectCommand = Cmd
                 da.Fill(ds)

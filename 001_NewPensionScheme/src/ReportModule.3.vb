@@ -1,10 +1,4 @@
 Imports System.Data.SqlClient
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.Shared
-Imports RupeeToWord.ConvertRupees
-Imports Microsoft.Office
-Imports Microsoft.Office.Interop
-Imports System.Data.OleDb
 
 Partial Public Class ReportModule
     Inherits System.Windows.Forms.Form
@@ -258,10 +252,9 @@ Partial Public Class ReportModule
 
     ''' <summary>
     ''' Each helper opens its own connection and sets its own labels. An exception in one stops the
-    ''' helpers after it, so their labels stay unchanged. Always returns True, typed as Object
-    ''' because no return type is declared.
+    ''' helpers after it, so their labels stay unchanged.
     ''' </summary>
-    Private Function DeskTopDisplay()
+    Private Function DeskTopDisplay() As Boolean
         InputLastMonth()
         OutputLastMonth()
         TotalInputData()
@@ -332,7 +325,6 @@ Partial Public Class ReportModule
                     ' "#,###.00" keeps the paise, so 1234.56 shows as "1,234.56".
                     Me.Label36.Text = "₹ " & Format(DS.Tables(0).Rows(0).Item("Balance"), "#,###.00")
                     Dim cr As New RupeeToWord.ConvertRupees()
-                    ' Val turns the field into a Double for the words converter.
                     Me.Label38.Text = "₹ " & cr.RupeesToWord(Val(DS.Tables(0).Rows(0).Item("Balance")))
 
 

@@ -5,8 +5,6 @@ Partial Public Class ReportModule
 
     Private Sub BackupToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem1.Click
         Me.Cursor = Cursors.WaitCursor
-        ' DBBackup gets the save dialog and reports success as a Boolean. Only the message differs
-        ' between the outcomes. An exception thrown inside it would leave the wait cursor set.
         If DBBackup(SaveFileDialog1) Then MsgBox("Backup Sucessfully", MsgBoxStyle.Information) Else MsgBox("Error in Backup", MsgBoxStyle.Information)
         Me.Cursor = Cursors.Default
 
@@ -23,25 +21,21 @@ Partial Public Class ReportModule
 
     End Sub
     Private Sub ListOfPersonsPRANNotMatchingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfPersonsPRANNotMatchingToolStripMenuItem.Click
-        Dim yer As String
-        yer = "spRptMonthWiseBlankPRAN"
-        Dim times As String = InputBox("Enter Year ")
+        Dim yearText As String = InputBox("Enter Year ")
 
-        If times = "" Then
+        If yearText = "" Then
             Exit Sub
         End If
 
-        Dim timess As String = InputBox("Enter Month")
-        If timess = "" Then
+        Dim monthText As String = InputBox("Enter Month")
+        If monthText = "" Then
             Exit Sub
         End If
 
         Dim monthNo As Integer
         Dim yearNo As Integer
-        ' Both inputs are parsed to integers because the month and year are joined into the SQL
-        ' text below. Only whole numbers reach the statement. Empty input already left at the
-        ' earlier checks.
-        If Not Integer.TryParse(timess, monthNo) OrElse Not Integer.TryParse(times, yearNo) Then
+        ' Parsed to integers because the month and year are joined into the SQL text below.
+        If Not Integer.TryParse(monthText, monthNo) OrElse Not Integer.TryParse(yearText, yearNo) Then
             MsgBox("Enter Month and Year as numbers", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -51,8 +45,7 @@ Partial Public Class ReportModule
         ' are in the GROUP BY so the HAVING can filter on them. The grouping also collapses
         ' repeated identical rows.
         pQuery = "SELECT     EmpDetail.[NPS Number] AS PPAN, EmpDetail.Emp_Name AS Emp_detail, EmpDetail.PRAN AS [PRAN as per Record], NpsReport.PRANNO AS [PRAN as per IPASS], NpsReport.BU AS [Bill Unit] FROM         EmpDetail FULL OUTER JOIN              NpsReport ON EmpDetail.[NPS Number] = NpsReport.PENSIONACCNO GROUP BY EmpDetail.[NPS Number], EmpDetail.Emp_Name, EmpDetail.PRAN, NpsReport.PRANNO, NpsReport.BU,NpsReport.Month,NpsReport.Year  HAVING      (EmpDetail.PRAN <> NpsReport.PRANNO) AND (LEN(NpsReport.PRANNO) = 12 and NpsReport.Month=" & monthNo & " and NpsReport.Year=" & yearNo & ") ORDER BY PPAN "
-        ' This item sets QryType and puts SQL text rather than a procedure name in pQuery. The
-        ' other list items here only set pQuery.
+        ' "TS": the list form runs pQuery as SQL text, not as a stored procedure.
         QryType = "TS"
         Dim s1 As New frmPRANNOTALOTTED()
 
@@ -68,8 +61,6 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub ListOfPRANUPDATEDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfPRANUPDATEDToolStripMenuItem.Click
-        ' Each list item stores a procedure name in pQuery, then opens a fresh list form with its
-        ' own title.
         pQuery = "spListOfPRANUPDATED"
 
         Dim s1 As New frmPRANNOTALOTTED()
@@ -136,8 +127,6 @@ Partial Public Class ReportModule
         Dim ssql As String
         ssql = "spAllPaoData"
         Me.Cursor = Cursors.WaitCursor
-        ' End Using disposes the connection even if Fill throws. The explicit Close is then a
-        ' no-op.
         Try
             Using SqlCon As New SqlConnection(ServerAdd())
 
@@ -150,18 +139,13 @@ Partial Public Class ReportModule
                 sqlDa.Fill(ds)
                 Dim PAOWISELIST1 As New PAOWISELIST()
 
-                ' Only the first result set of the procedure feeds the report. If the procedure
-                ' returns no result set, Tables(0) throws.
                 PAOWISELIST1.SetDataSource(ds.Tables(0))
-                ' Wide unit-wise listings print on legal landscape. The Non-IRA list uses A4 portrait.
                 PAOWISELIST1.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLegal
                 PAOWISELIST1.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
 
                 Dim frm As New frmrepo()
                 frm.CrystalReportViewer3.ReportSource = Nothing
                 frm.CrystalReportViewer3.ReportSource = PAOWISELIST1
-                ' The viewer form is shown modeless, so each click opens another viewer. The
-                ' connection closes once the data is in the DataSet, and the report does not need it.
                 frm.Show()
                 SqlCon.Close()
             End Using
@@ -183,7 +167,6 @@ Partial Public Class ReportModule
                 SqlCon.Open()
                 Dim sqlCmd As New SqlCommand(ssql, SqlCon)
                 sqlCmd.CommandType = CommandType.StoredProcedure
-                ' The list is limited to the PAO held in pPAO.
                 sqlCmd.Parameters.AddWithValue("@PAo", pPAO)
                 sqlDa.SelectCommand = sqlCmd
                 sqlDa.Fill(ds)
@@ -252,18 +235,18 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub ListOfPersonsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfPersonsToolStripMenuItem.Click
-        Dim timess As String
-        Dim times As String = InputBox("Enter Year ")
+        Dim monthText As String
+        Dim yearText As String = InputBox("Enter Year ")
 
 
         Dim ssql As String
         ssql = "spPersonsOutofPAO"
-        If times = "" Then
+        If yearText = "" Then
             Exit Sub
 
         End If
-        timess = InputBox("Enter Month")
-        If timess = "" Then
+        monthText = InputBox("Enter Month")
+        If monthText = "" Then
             Exit Sub
 
         End If
@@ -275,10 +258,9 @@ Partial Public Class ReportModule
                 SqlCon.Open()
                 Dim sqlCmd As New SqlCommand(ssql, SqlCon)
                 sqlCmd.CommandType = CommandType.StoredProcedure
-                ' Year and month go through as the typed strings, with no numeric check. AddWithValue
-                ' sends them as text, and any conversion happens on the server.
-                sqlCmd.Parameters.AddWithValue("@year", times)
-                sqlCmd.Parameters.AddWithValue("@month", timess)
+                ' Year and month go as the typed text, unchecked; the server converts them.
+                sqlCmd.Parameters.AddWithValue("@year", yearText)
+                sqlCmd.Parameters.AddWithValue("@month", monthText)
                 sqlCmd.Parameters.AddWithValue("@pao", pPAO)
                 sqlDa.SelectCommand = sqlCmd
                 sqlDa.Fill(ds)
@@ -299,18 +281,18 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub ListOfPersonsOUTOfNERToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfPersonsOUTOfNERToolStripMenuItem.Click
-        Dim timess As String
-        Dim times As String = InputBox("Enter Year ")
+        Dim monthText As String
+        Dim yearText As String = InputBox("Enter Year ")
 
 
         Dim ssql As String
         ssql = "spPersonsOutofNER"
-        If times = "" Then
+        If yearText = "" Then
             Exit Sub
 
         End If
-        timess = InputBox("Enter Month")
-        If timess = "" Then
+        monthText = InputBox("Enter Month")
+        If monthText = "" Then
             Exit Sub
 
         End If
@@ -322,10 +304,9 @@ Partial Public Class ReportModule
                 SqlCon.Open()
                 Dim sqlCmd As New SqlCommand(ssql, SqlCon)
                 sqlCmd.CommandType = CommandType.StoredProcedure
-                sqlCmd.Parameters.AddWithValue("@year", times)
-                ' Unlike the out-of-PAO report, pPAO is not passed, so this call is not limited to one
-                ' PAO.
-                sqlCmd.Parameters.AddWithValue("@month", timess)
+                sqlCmd.Parameters.AddWithValue("@year", yearText)
+                ' No @pao here, unlike the out-of-PAO report.
+                sqlCmd.Parameters.AddWithValue("@month", monthText)
 
                 sqlDa.SelectCommand = sqlCmd
                 sqlDa.Fill(ds)
@@ -347,18 +328,18 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub MonthlyBUWithoutDDOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthlyBUWithoutDDOToolStripMenuItem.Click
-        Dim timess As String
-        Dim times As String = InputBox("Enter Year ")
+        Dim monthText As String
+        Dim yearText As String = InputBox("Enter Year ")
 
 
         Dim ssql As String
         ssql = "spBUWithoutDDO"
-        If times = "" Then
+        If yearText = "" Then
             Exit Sub
 
         End If
-        timess = InputBox("Enter Month")
-        If timess = "" Then
+        monthText = InputBox("Enter Month")
+        If monthText = "" Then
             Exit Sub
 
         End If
@@ -370,9 +351,8 @@ Partial Public Class ReportModule
                 SqlCon.Open()
                 Dim sqlCmd As New SqlCommand(ssql, SqlCon)
                 sqlCmd.CommandType = CommandType.StoredProcedure
-                sqlCmd.Parameters.AddWithValue("@year", times)
-                ' Only year and month are passed. pPAO is not part of this call.
-                sqlCmd.Parameters.AddWithValue("@month", timess)
+                sqlCmd.Parameters.AddWithValue("@year", yearText)
+                sqlCmd.Parameters.AddWithValue("@month", monthText)
 
                 sqlDa.SelectCommand = sqlCmd
                 sqlDa.Fill(ds)
@@ -401,26 +381,22 @@ Partial Public Class ReportModule
             ' CreateDirectory does nothing if the folder already exists, so leftover files from an
             ' earlier run are zipped again.
             System.IO.Directory.CreateDirectory("D:\srinpsbackup")
-            Dim bcakupPATH As String = "D:\srinpsbackup\"
-            ' Each query starts with "use [DB];" so the table names resolve in DB whatever the
-            ' connection's default database is. Each table goes to its own text file in the
-            ' staging folder.
-            ExportToText("use [" & DB & "]; Select * from allempdetail", bcakupPATH & "allemp.txt")
-            ExportToText("use [" & DB & "]; Select * from BillUnit", bcakupPATH & "bu.txt")
-            ExportToText("use [" & DB & "]; Select * from empdetail", bcakupPATH & "Empdt.txt")
-            ExportToText("use [" & DB & "]; Select * from nps", bcakupPATH & "nps.txt")
-            ExportToText("use [" & DB & "]; Select * from updatepran", bcakupPATH & "updateprn.txt")
-            ExportToText("use [" & DB & "]; Select * from uploaddata", bcakupPATH & "upldnps.txt")
-            ExportToText("use [" & DB & "]; Select * from uploaddataNSDL", bcakupPATH & "upldnsdl.txt")
-            ExportToText("use [" & DB & "]; Select * from UTRdetail", bcakupPATH & "utr.txt")
-            ' The table list of DB is exported alongside the data.
-            ExportToText("use [" & DB & "]; select * from sys.tables", bcakupPATH & "tables.txt")
+            Dim backupPath As String = "D:\srinpsbackup\"
+            ' "use [DB];" makes the table names resolve in DB whatever the connection's default
+            ' database is.
+            ExportToText("use [" & DB & "]; Select * from allempdetail", backupPath & "allemp.txt")
+            ExportToText("use [" & DB & "]; Select * from BillUnit", backupPath & "bu.txt")
+            ExportToText("use [" & DB & "]; Select * from empdetail", backupPath & "Empdt.txt")
+            ExportToText("use [" & DB & "]; Select * from nps", backupPath & "nps.txt")
+            ExportToText("use [" & DB & "]; Select * from updatepran", backupPath & "updateprn.txt")
+            ExportToText("use [" & DB & "]; Select * from uploaddata", backupPath & "upldnps.txt")
+            ExportToText("use [" & DB & "]; Select * from uploaddataNSDL", backupPath & "upldnsdl.txt")
+            ExportToText("use [" & DB & "]; Select * from UTRdetail", backupPath & "utr.txt")
+            ExportToText("use [" & DB & "]; select * from sys.tables", backupPath & "tables.txt")
 
 
-            ' Shell starts zip.exe hidden and, with Wait True, returns once it has finished, so
-            ' the message box and the deletion below follow a complete archive. zip.exe must be
-            ' found from the process's working directory or path. -r adds the folder recursively
-            ' and -P sets the archive password.
+            ' Wait True: the archive is complete before the message and the deletion below.
+            ' zip.exe is found from the working directory or path; -P sets the archive password.
             Shell("zip.exe -r -P ZIP_PASSWORD d:\back.zip D:\srinpsbackup", AppWinStyle.Hide, True)
             MsgBox("File is Ready on D:\back.zip")
             If (System.IO.Directory.Exists("D:\srinpsbackup")) Then
@@ -453,7 +429,6 @@ Partial Public Class ReportModule
         Dim s1 As New frmMail()
 
         Me.AddOwnedForm(s1)
-        ' pSender is set before Show. The two mail items differ only in this value.
         pSender = "meldevia"
         s1.Show()
     End Sub
@@ -462,7 +437,6 @@ Partial Public Class ReportModule
         Dim s1 As New frmMail()
 
         Me.AddOwnedForm(s1)
-        ' Same form as the backup mail item, with pSender set to "others".
         pSender = "others"
 
         s1.Show()
@@ -472,22 +446,15 @@ Partial Public Class ReportModule
 
         Using sqlConn As New SqlConnection(ServerAdd)
             sqlConn.Open()
-            Dim ds As New DataSet()
-
-            Dim sqlDa As New SqlDataAdapter()
             Dim sqlCmd As New SqlCommand("spUpdatePAOALLDATA", sqlConn)
             sqlCmd.CommandType = CommandType.StoredProcedure
             sqlCmd.Parameters.AddWithValue("@PAO", pPAO)
-            ' ExecuteNonQuery blocks until spUpdatePAOALLDATA finishes for pPAO. Only then are
-            ' pQuery set and the list form opened.
             sqlCmd.ExecuteNonQuery()
 
             sqlConn.Close()
 
         End Using
 
-        ' The NSDL-only and EDP-only lists share the same update step. The title must match the
-        ' procedure chosen here.
         pQuery = "spDATAFoundATNSDLButNotInOurRecords"
         Dim s1 As New frmPRANNOTALOTTED()
 
@@ -500,13 +467,9 @@ Partial Public Class ReportModule
     Private Sub AllToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllToolStripMenuItem3.Click
         Using sqlConn As New SqlConnection(ServerAdd)
             sqlConn.Open()
-            Dim ds As New DataSet()
-
-            Dim sqlDa As New SqlDataAdapter()
             Dim sqlCmd As New SqlCommand("spUpdatePAOALLDATA", sqlConn)
             sqlCmd.CommandType = CommandType.StoredProcedure
             sqlCmd.Parameters.AddWithValue("@PAO", pPAO)
-            ' Same update as the NSDL-only item. Only the list procedure and title differ.
             sqlCmd.ExecuteNonQuery()
 
             sqlConn.Close()
@@ -522,15 +485,15 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub MonthWiseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthWiseToolStripMenuItem.Click
-        Dim timess As String
-        Dim times As String = InputBox("Enter Year")
+        Dim monthText As String
+        Dim yearText As String = InputBox("Enter Year")
 
-        If times = "" Then
+        If yearText = "" Then
             Exit Sub
 
         End If
-        timess = InputBox("Enter Month")
-        If timess = "" Then
+        monthText = InputBox("Enter Month")
+        If monthText = "" Then
             Exit Sub
 
         End If
@@ -539,18 +502,13 @@ Partial Public Class ReportModule
 
 
             sqlConn.Open()
-            Dim ds As New DataSet()
-
-            Dim sqlDa As New SqlDataAdapter()
             Dim sqlCmd As New SqlCommand("spUpdatePAOALLDATAmonthwise", sqlConn)
 
             sqlCmd.CommandType = CommandType.StoredProcedure
             sqlCmd.Parameters.AddWithValue("@PAO", pPAO)
-            sqlCmd.Parameters.AddWithValue("@month", timess)
-            sqlCmd.Parameters.AddWithValue("@year", times)
+            sqlCmd.Parameters.AddWithValue("@month", monthText)
+            sqlCmd.Parameters.AddWithValue("@year", yearText)
 
-            ' The month-wise update takes pPAO plus the typed month and year, and completes before
-            ' the list opens.
             sqlCmd.ExecuteNonQuery()
             sqlConn.Close()
         End Using
@@ -565,15 +523,15 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub MonthWiseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthWiseToolStripMenuItem1.Click
-        Dim timess As String
-        Dim times As String = InputBox("Enter Year")
+        Dim monthText As String
+        Dim yearText As String = InputBox("Enter Year")
 
-        If times = "" Then
+        If yearText = "" Then
             Exit Sub
 
         End If
-        timess = InputBox("Enter Month")
-        If timess = "" Then
+        monthText = InputBox("Enter Month")
+        If monthText = "" Then
             Exit Sub
 
         End If
@@ -582,15 +540,12 @@ Partial Public Class ReportModule
 
 
             sqlConn.Open()
-            Dim ds As New DataSet()
-
-            Dim sqlDa As New SqlDataAdapter()
             Dim sqlCmd As New SqlCommand("spUpdatePAOALLDATAmonthwise", sqlConn)
 
             sqlCmd.CommandType = CommandType.StoredProcedure
             sqlCmd.Parameters.AddWithValue("@PAO", pPAO)
-            sqlCmd.Parameters.AddWithValue("@month", timess)
-            sqlCmd.Parameters.AddWithValue("@year", times)
+            sqlCmd.Parameters.AddWithValue("@month", monthText)
+            sqlCmd.Parameters.AddWithValue("@year", yearText)
 
             sqlCmd.ExecuteNonQuery()
             sqlConn.Close()
@@ -610,18 +565,18 @@ Partial Public Class ReportModule
 
 
     Private Sub MonthlyBUWiseTotalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthlyBUWiseTotalToolStripMenuItem.Click
-        Dim timess As String
-        Dim times As String = InputBox("Enter Year ")
+        Dim monthText As String
+        Dim yearText As String = InputBox("Enter Year ")
 
 
         Dim ssql As String
         ssql = "spMonthwiseBUTotal"
-        If times = "" Then
+        If yearText = "" Then
             Exit Sub
 
         End If
-        timess = InputBox("Enter Month")
-        If timess = "" Then
+        monthText = InputBox("Enter Month")
+        If monthText = "" Then
             Exit Sub
 
         End If
@@ -631,10 +586,8 @@ Partial Public Class ReportModule
             SqlCon.Open()
             Dim sqlCmd As New SqlCommand(ssql, SqlCon)
             sqlCmd.CommandType = CommandType.StoredProcedure
-            sqlCmd.Parameters.AddWithValue("@year", times)
-            ' Same year and month handling as the other monthly reports. This handler does not
-            ' switch to the wait cursor.
-            sqlCmd.Parameters.AddWithValue("@month", timess)
+            sqlCmd.Parameters.AddWithValue("@year", yearText)
+            sqlCmd.Parameters.AddWithValue("@month", monthText)
 
             sqlDa.SelectCommand = sqlCmd
             sqlDa.Fill(ds)

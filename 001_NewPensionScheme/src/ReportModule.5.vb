@@ -1,8 +1,3 @@
-Imports Microsoft.Office.Interop
-Imports Microsoft.Office.Interop.Excel
-Imports System.Runtime.InteropServices
-Imports System.Data.OleDb
-
 Partial Public Class ReportModule
     Inherits System.Windows.Forms.Form
 
@@ -21,7 +16,7 @@ Partial Public Class ReportModule
         Day1 = InputBox("Enter date ")
 
         Using Con As SqlClient.SqlConnection = New SqlClient.SqlConnection(ServerAdd)
-            Dim dscashmemo As New DataSet
+            Dim ds As New DataSet
 
             Dim sdR As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter
             Con.Open()
@@ -33,17 +28,13 @@ Partial Public Class ReportModule
             cmdR.Parameters.Add(New SqlClient.SqlParameter("@dy", "%" & Trim(Day1) & "%"))
 
             sdR.SelectCommand = cmdR
-            ' The rows are copied into the DataSet here, so the report reads from memory and still
-            ' works after the Using block disposes the connection.
-            sdR.Fill(dscashmemo)
+            sdR.Fill(ds)
 
             Dim rptNew As New rptUploadeddataSummery
-            rptNew.SetDataSource(dscashmemo.Tables(0))
+            rptNew.SetDataSource(ds.Tables(0))
             rptNew.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
             rptNew.PrintOptions.PaperOrientation = CrystalDecisions.[Shared].PaperOrientation.Landscape
 
-            ' The viewer form is shown modelessly and is not owned, so it stays open on its own
-            ' while this menu remains usable.
             Dim frm As New frmrepo
             frm.CrystalReportViewer3.ReportSource = Nothing
             frm.CrystalReportViewer3.ReportSource = rptNew
@@ -61,7 +52,7 @@ Partial Public Class ReportModule
     Private Sub TotalOfPranlessContributionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalOfPranlessContributionsToolStripMenuItem.Click
         Try
             Using Con As SqlClient.SqlConnection = New SqlClient.SqlConnection(ServerAdd)
-                Dim dscashmemo As New DataSet
+                Dim ds As New DataSet
 
                 Dim sdR As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter
                 Con.Open()
@@ -76,10 +67,10 @@ Partial Public Class ReportModule
                 cmdR.CommandType = CommandType.Text
 
                 sdR.SelectCommand = cmdR
-                sdR.Fill(dscashmemo)
+                sdR.Fill(ds)
 
                 Dim rptNew As New rptPranlessTotal
-                rptNew.SetDataSource(dscashmemo.Tables(0))
+                rptNew.SetDataSource(ds.Tables(0))
                 rptNew.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                 rptNew.PrintOptions.PaperOrientation = CrystalDecisions.[Shared].PaperOrientation.Landscape
 
@@ -92,15 +83,10 @@ Partial Public Class ReportModule
                 Con.Close()
             End Using
         Finally
-            ' The cursor is reset after the Using block, once the report form has been shown or
-            ' the report has failed.
             Cursor = Cursors.Default
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The message depends only on the Boolean that ReIndexDB returns.
-    ''' </summary>
     Private Sub ReIndexOfDataBaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReIndexOfDataBaseToolStripMenuItem.Click
         Cursor = Cursors.WaitCursor
         If ReIndexDB() Then
@@ -166,7 +152,7 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub ToolStripMenuItem5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
-        ' These grid handlers set nothing but the caption before showing the form.
+        ' frmGrid picks its query by the caption, so each caption must match frmGrid's exactly.
         Dim fnew As New frmGrid
         fnew.Text = "PPAN USED MORE THEN ONE TIME"
         fnew.Show()
@@ -174,8 +160,7 @@ Partial Public Class ReportModule
 
     Private Sub InvalidLengthOfPPANToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InvalidLengthOfPPANToolStripMenuItem1.Click
         ' Here pQuery holds a stored procedure name, while the PRAN mismatch handler puts SQL text
-        ' in it. QryType is not set here, so it keeps its last value, for example "TS" after that
-        ' handler has run.
+        ' in it.
         pQuery = "spInvalidLengthOfPPAN"
         Dim fnew As New frmPRANNOTALOTTED
         AddOwnedForm(fnew)
@@ -196,27 +181,25 @@ Partial Public Class ReportModule
     ''' Lists staff whose recorded PRAN differs from the IPASS PRAN for one month and year.
     ''' </summary>
     Private Sub ListOfPersonsPRANNotMatchingWithIPASSRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListOfPersonsPRANNotMatchingWithIPASSRecordToolStripMenuItem.Click
-        Dim QryString As String = "spRptMonthWiseBlankPRAN"
-        Dim Year As String
-        Year = InputBox("Enter Year ")
-        ' An empty entry, which includes pressing Cancel, ends the handler without opening a grid.
-        If Year = "" Then
+        Dim yearText As String
+        yearText = InputBox("Enter Year ")
+        ' An empty entry, which includes pressing Cancel, ends the handler.
+        If yearText = "" Then
 
             Exit Sub
         End If
-        Dim Month1 As String
-        Month1 = InputBox("Enter Month")
-        If Month1 = "" Then
+        Dim monthText As String
+        monthText = InputBox("Enter Month")
+        If monthText = "" Then
 
             Exit Sub
         End If
 
         Dim yearValue As Integer
         Dim monthValue As Integer
-        ' Only values that parse as integers reach the SQL text below, and anything else exits
-        ' silently. For example, month "3" and year "2020" become "NpsReport.Month=3 and
-        ' NpsReport.Year=2020".
-        If Not Integer.TryParse(Year, yearValue) OrElse Not Integer.TryParse(Month1, monthValue) Then
+        ' Only values that parse as integers reach the SQL text below; anything else exits
+        ' silently.
+        If Not Integer.TryParse(yearText, yearValue) OrElse Not Integer.TryParse(monthText, monthValue) Then
             Exit Sub
         End If
 
@@ -226,7 +209,7 @@ Partial Public Class ReportModule
         ' filtered in HAVING.
         pQuery = "SELECT     EmpDetail.[NPS Number] AS PPAN, EmpDetail.Emp_Name AS Emp_detail, EmpDetail.PRAN AS [PRAN as per Record], NpsReport.PRANNO AS [PRAN as per IPASS], NpsReport.BU AS [Bill Unit] FROM         EmpDetail FULL OUTER JOIN              NpsReport ON EmpDetail.[NPS Number] = NpsReport.PENSIONACCNO GROUP BY EmpDetail.[NPS Number], EmpDetail.Emp_Name, EmpDetail.PRAN, NpsReport.PRANNO, NpsReport.BU,NpsReport.Month,NpsReport.Year  HAVING      (EmpDetail.PRAN <> NpsReport.PRANNO) AND (LEN(NpsReport.PRANNO) = 12 and NpsReport.Month=" & _
        monthValue.ToString() & " and NpsReport.Year=" & yearValue.ToString() & ") ORDER BY PPAN "
-        ' QryType is set to "TS" after pQuery, and the form is created only once both are set.
+        ' "TS": the list form runs pQuery as SQL text, not as a stored procedure.
         QryType = "TS"
         Dim fnew As New frmPRANNOTALOTTED
         AddOwnedForm(fnew)
@@ -265,7 +248,6 @@ Partial Public Class ReportModule
     End Sub
 
     Private Sub WorkshopBUNotFoundToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WorkshopBUNotFoundToolStripMenuItem.Click
-        ' The grid opens only for this one pPAO value. Any other value shows a message instead.
         If pPAO = "2006616" Then
             Dim fnew As New frmGrid
             fnew.Text = "Workshop BU not Found"
