@@ -10,24 +10,16 @@ Public Class UploadModule
     ''' NPS number is not already present.
     ''' </summary>
     Private Sub UplodingFromEDPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UplodingFromEDPToolStripMenuItem.Click
-        ' The Using block disposes the connection on every exit, including the early Exit Sub
-        ' paths that do not call Close.
         Using con As New SqlConnection(ServerAdd)
-            Dim da, da1, da2 As SqlDataAdapter
             Dim Cmd, Cmd1 As SqlCommand
-            Dim i, Y, M, PAM, PIS, PDA, PDP, PPS, PINC, RA1, RENP As Integer
-            Dim ds, ds3 As DataSet
-            Dim dt, dt3 As DataTable
-            Dim C, CEmpName, CBU, C1, F, CFINYear, x As String
-            Dim pcnt, p1cnt, impcnt As Integer
+            Dim Y, M, PAM, PDA, PDP, PPS, RA1, RENP As Integer
+            Dim fileNameChar, CEmpName, CBU, dataLine, npsNumber, CFINYear As String
+            Dim pcnt, impcnt As Integer
             Dim tran As SqlTransaction
 
-            ds = New DataSet
-            da = New SqlDataAdapter
             con.Open()
             OpenFileDialog1.ShowDialog()
             Dim path As String = OpenFileDialog1.FileName
-            ' An empty path stops the import before the file is opened.
             If path = "" Then
                 MsgBox("File Not Selected")
                 Exit Sub
@@ -35,26 +27,22 @@ Public Class UploadModule
             Dim sr As StreamReader = New StreamReader(path)
             pcnt = 0
             impcnt = 0
-            F = ""
-            CEmpName = ""
-            CBU = ""
-            CFINYear = ""
             ' Only the last character of the path is kept, and it is stored as FileName. Two files
             ' whose names end in the same character count as the same file in the duplicate check
             ' below.
-            C = Strings.Right(path, 1)
+            fileNameChar = Strings.Right(path, 1)
 
             Try
-                C1 = sr.ReadLine
-                Y = C1.Substring(0, 4)
-                M = C1.Substring(4, 2)
+                dataLine = sr.ReadLine
+                Y = dataLine.Substring(0, 4)
+                M = dataLine.Substring(4, 2)
                 Dim d As New DataSet1
                 Dim da10 As New SqlDataAdapter
                 Cmd = New SqlCommand("SELECT    * FROM         NPS WHERE     (PYear = @Year) AND (PMonth = @Month) AND (FileName = @FileName)", con)
                 Cmd.CommandType = CommandType.Text
                 Cmd.Parameters.Add(New SqlParameter("year", Y))
                 Cmd.Parameters.Add(New SqlParameter("month", M))
-                Cmd.Parameters.Add(New SqlParameter("filename", C))
+                Cmd.Parameters.Add(New SqlParameter("filename", fileNameChar))
                 da10.SelectCommand = Cmd
                 da10.Fill(d)
                 Dim l1 As Integer = d.Tables(0).Rows.Count
@@ -73,25 +61,25 @@ Public Class UploadModule
                 tran = con.BeginTransaction()
                 ' The length of the first line picks the layout: 76, 71 or 81 characters. Every
                 ' later line is read with the same offsets, whatever its own length.
-                If Len(C1) = 76 Then
+                If Len(dataLine) = 76 Then
                     Do
                         ' An empty line ends the import at that point and shows the totals. Lines
                         ' after it are not read.
-                        If C1 = "" Then
+                        If dataLine = "" Then
                             tran.Commit()
                             MsgBox(pcnt & " Records Saved")
                             MsgBox(impcnt & " new Employees Added")
                             Exit Sub
 
                         Else
-                            Y = C1.Substring(0, 4)
-                            M = C1.Substring(4, 2)
+                            Y = dataLine.Substring(0, 4)
+                            M = dataLine.Substring(4, 2)
                             ' Layout 76: bill unit at 6 (3 chars), name at 9 (21 chars), NPS
                             ' number at 30 (16 chars), then six 5-character amounts from 46: pay,
                             ' dp, da, amount, arrear and npa.
-                            CBU = C1.Substring(6, 3)
-                            CEmpName = C1.Substring(9, 21)
-                            F = C1.Substring(30, 16)
+                            CBU = dataLine.Substring(6, 3)
+                            CEmpName = dataLine.Substring(9, 21)
+                            npsNumber = dataLine.Substring(30, 16)
                             ' The financial year runs April to March. For example, year 2015 with
                             ' month 4 gives "2015-16", and year 2015 with month 3 gives "2014-15".
                             ' The year must have four digits for Substring(2, 2) to take the last
@@ -104,12 +92,12 @@ Public Class UploadModule
                             ' A blank five-character amount field is stored as 0. Otherwise the
                             ' trimmed text is converted to Integer, so a non-numeric value raises
                             ' an exception and is handled by the Catch below.
-                            If Trim(C1.Substring(46, 5)) = "" Then : PPS = 0 : Else : PPS = Trim(C1.Substring(46, 5)) : End If
-                            If Trim(C1.Substring(51, 5)) = "" Then : PDP = 0 : Else : PDP = Trim(C1.Substring(51, 5)) : End If
-                            If Trim(C1.Substring(56, 5)) = "" Then : PDA = 0 : Else : PDA = Trim(C1.Substring(56, 5)) : End If
-                            If Trim(C1.Substring(61, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(C1.Substring(61, 5)) : End If
-                            If Trim(C1.Substring(66, 5)) = "" Then : RA1 = 0 : Else : RA1 = Trim(C1.Substring(66, 5)) : End If
-                            If Trim(C1.Substring(71, 5)) = "" Then : RENP = 0 : Else : RENP = Trim(C1.Substring(71, 5)) : End If
+                            If Trim(dataLine.Substring(46, 5)) = "" Then : PPS = 0 : Else : PPS = Trim(dataLine.Substring(46, 5)) : End If
+                            If Trim(dataLine.Substring(51, 5)) = "" Then : PDP = 0 : Else : PDP = Trim(dataLine.Substring(51, 5)) : End If
+                            If Trim(dataLine.Substring(56, 5)) = "" Then : PDA = 0 : Else : PDA = Trim(dataLine.Substring(56, 5)) : End If
+                            If Trim(dataLine.Substring(61, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(dataLine.Substring(61, 5)) : End If
+                            If Trim(dataLine.Substring(66, 5)) = "" Then : RA1 = 0 : Else : RA1 = Trim(dataLine.Substring(66, 5)) : End If
+                            If Trim(dataLine.Substring(71, 5)) = "" Then : RENP = 0 : Else : RENP = Trim(dataLine.Substring(71, 5)) : End If
 
                             ' Each insert runs inside the file's transaction, which is committed
                             ' once the loop ends or stops at an empty line.
@@ -118,7 +106,7 @@ Public Class UploadModule
                             Cmd.Parameters.Add(New SqlParameter("@YEAR", Y))
                             Cmd.Parameters.Add(New SqlParameter("@MONTH", M))
                             Cmd.Parameters.Add(New SqlParameter("@BU", CBU))
-                            Cmd.Parameters.Add(New SqlParameter("@NPS", F))
+                            Cmd.Parameters.Add(New SqlParameter("@NPS", npsNumber))
                             Cmd.Parameters.Add(New SqlParameter("@PAY", PPS))
                             Cmd.Parameters.Add(New SqlParameter("@DP", PDP))
                             Cmd.Parameters.Add(New SqlParameter("@DA", PDA))
@@ -127,7 +115,7 @@ Public Class UploadModule
                             Cmd.Parameters.Add(New SqlParameter("@NPA", RENP))
                             ' Imported rows always start with status "0".
                             Cmd.Parameters.Add(New SqlParameter("@STATUS", "0"))
-                            Cmd.Parameters.Add(New SqlParameter("@FILENAME", C))
+                            Cmd.Parameters.Add(New SqlParameter("@FILENAME", fileNameChar))
                             Cmd.Parameters.Add(New SqlParameter("@EMPNAME", CEmpName))
                             Cmd.Parameters.Add(New SqlParameter("@FINYEAR", CFINYear))
                             Cmd.ExecuteNonQuery()
@@ -136,7 +124,7 @@ Public Class UploadModule
                             Dim da4 As New SqlDataAdapter
                             Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con, tran)
                             cmd4.CommandType = CommandType.Text
-                            cmd4.Parameters.Add(New SqlParameter("nps", F))
+                            cmd4.Parameters.Add(New SqlParameter("nps", npsNumber))
                             da4.SelectCommand = cmd4
                             da4.Fill(ds1)
                             Dim l2 As Integer = ds1.Tables(0).Rows.Count
@@ -155,7 +143,7 @@ Public Class UploadModule
                                 Cmd = New SqlCommand("begin tran t2 INSERT INTO EmpDetail     (Emp_Name, [NPS Number], Cur_Stat, Remark) VALUES     (@Empname,@npsnumber, N'0', N'N/A') commit tran t2", con, tran)
                                 Cmd.CommandType = CommandType.Text
                                 Cmd.Parameters.Add(New SqlParameter("@empname", CEmpName))
-                                Cmd.Parameters.Add(New SqlParameter("@npsnumber", F))
+                                Cmd.Parameters.Add(New SqlParameter("@npsnumber", npsNumber))
                                 Cmd.ExecuteNonQuery()
                                 impcnt = impcnt + 1
 
@@ -164,9 +152,9 @@ Public Class UploadModule
 
                         End If
 
-                        C1 = sr.ReadLine
+                        dataLine = sr.ReadLine
 
-                    Loop Until C1 Is Nothing
+                    Loop Until dataLine Is Nothing
                     tran.Commit()
                     sr.Close()
 
@@ -174,9 +162,9 @@ Public Class UploadModule
                     MsgBox(impcnt & " new Employees Added")
                     Exit Sub
 
-                ElseIf Len(C1) = 71 Then
+                ElseIf Len(dataLine) = 71 Then
                     Do
-                        If C1 = "" Then
+                        If dataLine = "" Then
                             tran.Commit()
                             MsgBox(pcnt & " Records Saved")
                             MsgBox(impcnt & " new Employees Added")
@@ -186,27 +174,27 @@ Public Class UploadModule
                             ' Layout 71: the name is 26 characters, so the NPS number moves to 35
                             ' and the four amounts start at 51. This layout has no arrear or npa
                             ' fields, and both are stored as "0".
-                            Y = C1.Substring(0, 4)
-                            M = C1.Substring(4, 2)
-                            CBU = C1.Substring(6, 3)
-                            CEmpName = C1.Substring(9, 26)
-                            F = C1.Substring(35, 16)
+                            Y = dataLine.Substring(0, 4)
+                            M = dataLine.Substring(4, 2)
+                            CBU = dataLine.Substring(6, 3)
+                            CEmpName = dataLine.Substring(9, 26)
+                            npsNumber = dataLine.Substring(35, 16)
                             If M >= 4 And M <= 12 Then
                                 CFINYear = Y.ToString & "-" & (Y + 1).ToString.Substring(2, 2)
                             Else
                                 CFINYear = (Y - 1).ToString & "-" & Y.ToString.Substring(2, 2)
                             End If
-                            If Trim(C1.Substring(51, 5)) = "" Then : PPS = 0 : Else : PPS = Trim(C1.Substring(51, 5)) : End If
-                            If Trim(C1.Substring(56, 5)) = "" Then : PDP = 0 : Else : PDP = Trim(C1.Substring(56, 5)) : End If
-                            If Trim(C1.Substring(61, 5)) = "" Then : PDA = 0 : Else : PDA = Trim(C1.Substring(61, 5)) : End If
-                            If Trim(C1.Substring(66, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(C1.Substring(66, 5)) : End If
+                            If Trim(dataLine.Substring(51, 5)) = "" Then : PPS = 0 : Else : PPS = Trim(dataLine.Substring(51, 5)) : End If
+                            If Trim(dataLine.Substring(56, 5)) = "" Then : PDP = 0 : Else : PDP = Trim(dataLine.Substring(56, 5)) : End If
+                            If Trim(dataLine.Substring(61, 5)) = "" Then : PDA = 0 : Else : PDA = Trim(dataLine.Substring(61, 5)) : End If
+                            If Trim(dataLine.Substring(66, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(dataLine.Substring(66, 5)) : End If
 
                             Cmd1 = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,finyear) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con, tran)
                             Cmd1.CommandType = CommandType.Text
                             Cmd1.Parameters.Add(New SqlParameter("@YEAR", Y))
                             Cmd1.Parameters.Add(New SqlParameter("@MONTH", M))
                             Cmd1.Parameters.Add(New SqlParameter("@BU", CBU))
-                            Cmd1.Parameters.Add(New SqlParameter("@NPS", F))
+                            Cmd1.Parameters.Add(New SqlParameter("@NPS", npsNumber))
                             Cmd1.Parameters.Add(New SqlParameter("@PAY", PPS))
                             Cmd1.Parameters.Add(New SqlParameter("@DP", PDP))
                             Cmd1.Parameters.Add(New SqlParameter("@DA", PDA))
@@ -214,7 +202,7 @@ Public Class UploadModule
                             Cmd1.Parameters.Add(New SqlParameter("@ARREAR", "0"))
                             Cmd1.Parameters.Add(New SqlParameter("@NPA", "0"))
                             Cmd1.Parameters.Add(New SqlParameter("@STATUS", "0"))
-                            Cmd1.Parameters.Add(New SqlParameter("@FILENAME", C))
+                            Cmd1.Parameters.Add(New SqlParameter("@FILENAME", fileNameChar))
                             Cmd1.Parameters.Add(New SqlParameter("@EMPNAME", CEmpName))
                             Cmd1.Parameters.Add(New SqlParameter("@FINYEAR", CFINYear))
                             Cmd1.ExecuteNonQuery()
@@ -224,7 +212,7 @@ Public Class UploadModule
                             Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con, tran)
 
                             cmd4.CommandType = CommandType.Text
-                            cmd4.Parameters.Add(New SqlParameter("nps", F))
+                            cmd4.Parameters.Add(New SqlParameter("nps", npsNumber))
                             da4.SelectCommand = cmd4
                             da4.Fill(ds4)
                             Dim l4 As Integer = ds4.Tables(0).Rows.Count
@@ -237,7 +225,7 @@ Public Class UploadModule
                                 Cmd1 = New SqlCommand("begin tran t1 INSERT INTO EmpDetail (Emp_Name, [NPS Number]) VALUES  (@Empname,@npsnumber) commit tran t1", con, tran)
                                 Cmd1.CommandType = CommandType.Text
                                 Cmd1.Parameters.Add(New SqlParameter("@empname", CEmpName))
-                                Cmd1.Parameters.Add(New SqlParameter("@npsnumber", F))
+                                Cmd1.Parameters.Add(New SqlParameter("@npsnumber", npsNumber))
                                 Cmd1.ExecuteNonQuery()
                                 impcnt = impcnt + 1
 
@@ -245,16 +233,16 @@ Public Class UploadModule
 
                         End If
 
-                        C1 = sr.ReadLine
-                    Loop Until C1 Is Nothing
+                        dataLine = sr.ReadLine
+                    Loop Until dataLine Is Nothing
                     tran.Commit()
                     sr.Close()
                     MsgBox(pcnt & " Records Saved")
                     MsgBox(impcnt & " new Employees Added")
                     Exit Sub
-                ElseIf Len(C1) = 81 Then
+                ElseIf Len(dataLine) = 81 Then
                     Do
-                        If C1 = "" Then
+                        If dataLine = "" Then
                             tran.Commit()
                             MsgBox(pcnt & " Records Saved")
                             MsgBox(impcnt & " new Employees Added")
@@ -263,28 +251,28 @@ Public Class UploadModule
 
                             ' Layout 81 uses the offsets of layout 71 and adds arrear at 71 and
                             ' npa at 76.
-                            Y = C1.Substring(0, 4)
-                            M = C1.Substring(4, 2)
-                            CBU = C1.Substring(6, 3)
-                            CEmpName = C1.Substring(9, 26)
-                            F = C1.Substring(35, 16)
+                            Y = dataLine.Substring(0, 4)
+                            M = dataLine.Substring(4, 2)
+                            CBU = dataLine.Substring(6, 3)
+                            CEmpName = dataLine.Substring(9, 26)
+                            npsNumber = dataLine.Substring(35, 16)
                             If M >= 4 And M <= 12 Then
                                 CFINYear = Y.ToString & "-" & (Y + 1).ToString.Substring(2, 2)
                             Else
                                 CFINYear = (Y - 1).ToString & "-" & Y.ToString.Substring(2, 2)
                             End If
-                            If Trim(C1.Substring(51, 5)) = "" Then : PPS = 0 : Else : PPS = Trim(C1.Substring(51, 5)) : End If
-                            If Trim(C1.Substring(56, 5)) = "" Then : PDP = 0 : Else : PDP = Trim(C1.Substring(56, 5)) : End If
-                            If Trim(C1.Substring(61, 5)) = "" Then : PDA = 0 : Else : PDA = Trim(C1.Substring(61, 5)) : End If
-                            If Trim(C1.Substring(66, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(C1.Substring(66, 5)) : End If
-                            If Trim(C1.Substring(71, 5)) = "" Then : RA1 = 0 : Else : RA1 = Trim(C1.Substring(71, 5)) : End If
-                            If Trim(C1.Substring(76, 5)) = "" Then : RENP = 0 : Else : RENP = Trim(C1.Substring(76, 5)) : End If
+                            If Trim(dataLine.Substring(51, 5)) = "" Then : PPS = 0 : Else : PPS = Trim(dataLine.Substring(51, 5)) : End If
+                            If Trim(dataLine.Substring(56, 5)) = "" Then : PDP = 0 : Else : PDP = Trim(dataLine.Substring(56, 5)) : End If
+                            If Trim(dataLine.Substring(61, 5)) = "" Then : PDA = 0 : Else : PDA = Trim(dataLine.Substring(61, 5)) : End If
+                            If Trim(dataLine.Substring(66, 5)) = "" Then : PAM = 0 : Else : PAM = Trim(dataLine.Substring(66, 5)) : End If
+                            If Trim(dataLine.Substring(71, 5)) = "" Then : RA1 = 0 : Else : RA1 = Trim(dataLine.Substring(71, 5)) : End If
+                            If Trim(dataLine.Substring(76, 5)) = "" Then : RENP = 0 : Else : RENP = Trim(dataLine.Substring(76, 5)) : End If
                             Cmd1 = New SqlCommand("begin tran t1 INSERT INTO NPS    (PYear, PMonth, BillUnit, NpsNumber, Pay, dp, da, amt, arrear, npa, status, FileName, EmpName,finyear) VALUES        (@YEAR,@MONTH,@bu,@nps,@pay,@dp,@DA,@AMT,@ARREAR,@NPA,@STATUS,@FILENAME,@EMPNAME,@FINYEAR) commit tran t1", con, tran)
                             Cmd1.CommandType = CommandType.Text
                             Cmd1.Parameters.Add(New SqlParameter("@YEAR", Y))
                             Cmd1.Parameters.Add(New SqlParameter("@MONTH", M))
                             Cmd1.Parameters.Add(New SqlParameter("@BU", CBU))
-                            Cmd1.Parameters.Add(New SqlParameter("@NPS", F))
+                            Cmd1.Parameters.Add(New SqlParameter("@NPS", npsNumber))
                             Cmd1.Parameters.Add(New SqlParameter("@PAY", PPS))
                             Cmd1.Parameters.Add(New SqlParameter("@DP", PDP))
                             Cmd1.Parameters.Add(New SqlParameter("@DA", PDA))
@@ -292,7 +280,7 @@ Public Class UploadModule
                             Cmd1.Parameters.Add(New SqlParameter("@ARREAR", RA1))
                             Cmd1.Parameters.Add(New SqlParameter("@NPA", RENP))
                             Cmd1.Parameters.Add(New SqlParameter("@STATUS", "0"))
-                            Cmd1.Parameters.Add(New SqlParameter("@FILENAME", C))
+                            Cmd1.Parameters.Add(New SqlParameter("@FILENAME", fileNameChar))
                             Cmd1.Parameters.Add(New SqlParameter("@EMPNAME", CEmpName))
                             Cmd1.Parameters.Add(New SqlParameter("@FINYEAR", CFINYear))
                             Cmd1.ExecuteNonQuery()
@@ -302,7 +290,7 @@ Public Class UploadModule
                             Dim cmd4 As New SqlCommand("select * from empdetail where [nps number]=@nps", con, tran)
 
                             cmd4.CommandType = CommandType.Text
-                            cmd4.Parameters.Add(New SqlParameter("nps", F))
+                            cmd4.Parameters.Add(New SqlParameter("nps", npsNumber))
                             da4.SelectCommand = cmd4
                             da4.Fill(ds4)
                             Dim l4 As Integer = ds4.Tables(0).Rows.Count
@@ -312,7 +300,7 @@ Public Class UploadModule
                                 Cmd1 = New SqlCommand("begin tran t1 INSERT INTO EmpDetail (Emp_Name, [NPS Number]) VALUES  (@Empname,@npsnumber) commit tran t1", con, tran)
                                 Cmd1.CommandType = CommandType.Text
                                 Cmd1.Parameters.Add(New SqlParameter("@empname", CEmpName))
-                                Cmd1.Parameters.Add(New SqlParameter("@npsnumber", F))
+                                Cmd1.Parameters.Add(New SqlParameter("@npsnumber", npsNumber))
                                 Cmd1.ExecuteNonQuery()
                                 impcnt = impcnt + 1
 
@@ -320,8 +308,8 @@ Public Class UploadModule
 
                         End If
 
-                        C1 = sr.ReadLine
-                    Loop Until C1 Is Nothing
+                        dataLine = sr.ReadLine
+                    Loop Until dataLine Is Nothing
                     tran.Commit()
                     sr.Close()
                     ' Only this layout closes the connection here. The Using block closes it for
@@ -351,16 +339,15 @@ Public Class UploadModule
 
 
     Private Sub GotoReportModuleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GotoReportModuleToolStripMenuItem.Click
-        Dim u As String
-        ' OkCancel (1) Or AbortRetryIgnore (2) gives 3, the value of YesNoCancel, so the box shows
-        ' Yes, No and Cancel. Cancel does nothing, No opens the report module and keeps this form,
-        ' and Yes opens it and closes this form.
-        u = MsgBox("Are You Want to Close Current session", MsgBoxStyle.Information Or MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore)
-        If u = MsgBoxResult.Cancel Then
+        Dim answer As MsgBoxResult
+        ' Cancel does nothing, No opens the report module and keeps this form, and Yes opens it
+        ' and closes this form.
+        answer = MsgBox("Are You Want to Close Current session", MsgBoxStyle.Information Or MsgBoxStyle.YesNoCancel)
+        If answer = MsgBoxResult.Cancel Then
 
         Else
             ReportModule.Show()
-            If u = MsgBoxResult.Yes Then
+            If answer = MsgBoxResult.Yes Then
                 Me.Close()
 
             End If

@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Public Class frmDatatouploadfornsdl
-    Dim r = 0
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
@@ -100,11 +99,9 @@ Public Class frmDatatouploadfornsdl
         Try
             ' The form does not upload anything itself. It only records the grid rows as uploaded
             ' once the user confirms.
-            Dim answer As Integer = MsgBox("Are You Sure That Data Has Been Uploaded to NSDL Site", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical)
+            Dim answer As MsgBoxResult = MsgBox("Are You Sure That Data Has Been Uploaded to NSDL Site", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical)
             If answer = vbNo Then Exit Sub
             Cursor = Cursors.WaitCursor
-            Dim ds As New DataSet
-            Dim da As New SqlDataAdapter
 
 
             Using conection As New SqlConnection(ServerAdd)

@@ -122,7 +122,7 @@ Public Class frmGrid
                 Dim ds As New DataSet()
                 Dim da As New SqlClient.SqlDataAdapter()
                 cn.Open()
-                Dim sql As String = ""
+                Dim sql As String
                 ' Status values other than '0' and '1' give a NULL Pay Status. A row where SCB or
                 ' GCB is NULL adds nothing to Amount, because the sum inside is NULL and SUM skips
                 ' NULLs.
@@ -172,7 +172,7 @@ Public Class frmGrid
                 Dim ds As New DataSet()
                 Dim da As New SqlClient.SqlDataAdapter()
                 cn.Open()
-                Dim sql As String = ""
+                Dim sql As String
                 ' Lists NPS rows for the given month whose NPS number has no upload row in that
                 ' same month. If the subquery returns any NULL NpsNumber, NOT IN matches nothing
                 ' and the grid is empty.
@@ -229,7 +229,6 @@ Public Class frmGrid
                 Me.Cursor = Cursors.WaitCursor
                 Dim cmd As New SqlClient.SqlCommand(sql, cn)
                 cmd.CommandType = CommandType.StoredProcedure
-                ' The procedure receives the finance year text as typed, without any check.
                 cmd.Parameters.Add(New SqlClient.SqlParameter("@FinYear", yr))
                 da.SelectCommand = cmd
                 da.Fill(ds)
@@ -300,8 +299,7 @@ Public Class frmGrid
 
     ''' <summary>
     ''' Balance per NPS number is the input sum in NPS_OLD minus the output sum in
-    ''' uploaddataNSDL_OLD. For example, input 5000 with no upload rows gives output 0 through
-    ''' isnull and balance 5000 (type 1). Input 5000 with uploads of 6000 gives -1000 (type 2).
+    ''' uploaddataNSDL_OLD, where no upload rows count as 0.
     ''' </summary>
     Private Function BalanceAmt(ByVal BalType As Integer) As Object
         Try
@@ -570,8 +568,7 @@ Public Class frmGrid
                 Dim ds As New DataSet()
                 Dim da As New SqlClient.SqlDataAdapter()
                 cn.Open()
-                Dim sql As String = ""
-                ' Lists NPS_OLD rows of the given month whose PRAN does not appear in EmpDetail.
+                Dim sql As String
                 sql = "SELECT * FROM NPS_OLD WHERE PMonth=@mon AND PYear=@year AND PRAN NOT IN (SELECT PRAN FROM EmpDetail)"
                 Me.Cursor = Cursors.WaitCursor
                 Dim cmd As New SqlClient.SqlCommand(sql, cn)
@@ -658,7 +655,6 @@ Public Class frmGrid
                 Dim ds As New DataSet()
                 Dim da As New SqlClient.SqlDataAdapter()
                 cn.Open()
-                ' Shows DATANOTSEND exactly as stored, with no period prompt.
                 Dim sql As String = "SELECT     PYear, PMonth, BillUnit, NpsNumber, EmpName, SCB,GCB, " _
                 & "case when DATANOTSEND.status='*' then 'Previous Year CB' " _
                 & "when DATANOTSEND.status='0' then 'Regular' " _

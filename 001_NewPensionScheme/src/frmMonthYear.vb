@@ -2,8 +2,6 @@ Imports System.Data.SqlClient
 Public Class frmMonthYear
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' The button does nothing unless the flag is set. The flag is cleared after success or
-        ' failure.
         If CallFromIPASImport = True Then
             Try
                 Using conn As New SqlConnection(ServerAdd)
@@ -14,29 +12,28 @@ Public Class frmMonthYear
                     Dim sqlQuery1 As String
                     Dim InsertCommand As SqlClient.SqlCommand
                     Dim pPathName As String
-                    Dim ReportMonth1 As String
-                    Dim fRow As Integer
-                    Dim FinYear As String
+                    Dim reportYear As String
+                    Dim reportMonth As Integer
+                    Dim reportFinYear As String
                     Dim UpdateCommand As SqlClient.SqlCommand
                     Dim UpdateCommand1 As SqlClient.SqlCommand
                     Dim UpdateCommand2 As SqlClient.SqlCommand
                     Dim tran As SqlTransaction
                     conn.Open()
-                    fRow = DateTimePicker1.Value.Month
-                    ReportMonth1 = DateTimePicker1.Value.Year
+                    reportMonth = DateTimePicker1.Value.Month
+                    reportYear = DateTimePicker1.Value.Year
                     ' The financial year runs April to March, so May 2024 gives "2024-2025" and
                     ' February 2024 gives "2023-2024".
-                    If fRow >= 4 And fRow <= 12 Then
-                        FinYear = ReportMonth1.ToString & "-" & (ReportMonth1 + 1).ToString
+                    If reportMonth >= 4 And reportMonth <= 12 Then
+                        reportFinYear = reportYear.ToString & "-" & (reportYear + 1).ToString
                     Else
-                        FinYear = (ReportMonth1 - 1).ToString & "-" & ReportMonth1.ToString
+                        reportFinYear = (reportYear - 1).ToString & "-" & reportYear.ToString
                     End If
                     OpenFileDialog1.ShowDialog()
                     pPathName = OpenFileDialog1.FileName
                     If pPathName = "" Then MsgBox("File Not Selected") : Exit Sub
                     Result = MsgBox("Are You Sure To Save Data " & vbCrLf & "for " & DateTimePicker1.Value.Month & " Year " & DateTimePicker1.Value.Year, MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "New Pension")
-                    ' 7 is MsgBoxResult.No.
-                    If Result = 7 Then
+                    If Result = MsgBoxResult.No Then
                         Exit Sub
                     End If
 
@@ -73,7 +70,7 @@ Public Class frmMonthYear
                     ' select list.
                     sqlQuery = "insert into NpsReport " & _
                                "select  BU, EMPNO, EMPNAME, PENSIONACCNO, DDONO, PRANNO, BASIC, DA, NPS, NPSA, CO6NUMBER, CO6DATE, CO7NUMBER, CO7DATE, BATCHID, BOOKDATE," & _
-                               fRow & "," & ReportMonth1 & ",@PAO from NpsReporttemp"
+                               reportMonth & "," & reportYear & ",@PAO from NpsReporttemp"
                     UpdateCommand = New SqlClient.SqlCommand(sqlQuery, conn, tran)
                     UpdateCommand.CommandType = CommandType.Text
                     ' A null pPAO is stored as an empty string.
@@ -87,9 +84,9 @@ Public Class frmMonthYear
                         ' literal opens with a space, so the stored value reads like ' 2023-2024'.
                         sqlQuery = " INSERT INTO NPS " & _
                                 " SELECT     Year, Month, BU, PENSIONACCNO, BASIC, 0 AS DP, DA, NPS, 0 AS ARR, 0 AS NPA, 0 AS STATUS, 'I' AS FLNAM, EMPNAME, ' " & _
-                                FinYear & "' AS FINYR, '' AS REMARK, null AS TBL,null as updt,  @PAO as PAO " & _
+                                reportFinYear & "' AS FINYR, '' AS REMARK, null AS TBL,null as updt,  @PAO as PAO " & _
                                 " FROM         NpsReport " & _
-                                " WHERE     Year = " & ReportMonth1 & " AND Month =" & fRow & " AND (BU IN  " & _
+                                " WHERE     Year = " & reportYear & " AND Month =" & reportMonth & " AND (BU IN  " & _
                                 "  (SELECT     BillUnit  FROM          BillUnit))"
                         UpdateCommand1 = New SqlClient.SqlCommand(sqlQuery, conn, tran)
                         UpdateCommand1.CommandType = CommandType.Text
@@ -100,9 +97,9 @@ Public Class frmMonthYear
                         ' the NPSA amount with STATUS 1.
                         sqlQuery1 = " INSERT INTO NPS " & _
                             " SELECT     Year, Month, BU, PENSIONACCNO, BASIC, 0 AS DP, DA, NPSA, 0 AS ARR, 0 AS NPA, 1 AS STATUS, 'I' AS FLNAM, EMPNAME, ' " & _
-                            FinYear & "' AS FINYR, 'Arrear By IPAS' AS REMARK, null AS TBL,null as updt,  @PAO as PAO " & _
+                            reportFinYear & "' AS FINYR, 'Arrear By IPAS' AS REMARK, null AS TBL,null as updt,  @PAO as PAO " & _
                             " FROM         NpsReport " & _
-                            " WHERE     (NPSA > 0) AND Year = " & ReportMonth1 & " AND Month =" & fRow & _
+                            " WHERE     (NPSA > 0) AND Year = " & reportYear & " AND Month =" & reportMonth & _
                              " AND (BU IN " & _
                              " (SELECT     BillUnit  FROM          BillUnit))"
                         UpdateCommand2 = New SqlClient.SqlCommand(sqlQuery1, conn, tran)
@@ -113,9 +110,9 @@ Public Class frmMonthYear
                     Else
                         sqlQuery = " INSERT INTO NPS " & _
                                 " SELECT     Year, Month, BU, PENSIONACCNO, BASIC, 0 AS DP, DA, NPS, 0 AS ARR, 0 AS NPA, 0 AS STATUS, 'I' AS FLNAM, EMPNAME, ' " & _
-                                FinYear & "' AS FINYR, '' AS REMARK, null AS TBL,null as updt, @PAO as PAO " & _
+                                reportFinYear & "' AS FINYR, '' AS REMARK, null AS TBL,null as updt, @PAO as PAO " & _
                                 " FROM         NpsReport " & _
-                                " WHERE     Year = " & ReportMonth1 & " AND Month =" & fRow
+                                " WHERE     Year = " & reportYear & " AND Month =" & reportMonth
                         UpdateCommand1 = New SqlClient.SqlCommand(sqlQuery, conn, tran)
                         UpdateCommand1.CommandType = CommandType.Text
                         UpdateCommand1.Parameters.AddWithValue("@PAO", If(pPAO, ""))
@@ -123,9 +120,9 @@ Public Class frmMonthYear
 
                         sqlQuery1 = " INSERT INTO NPS " & _
                             " SELECT     Year, Month, BU, PENSIONACCNO, BASIC, 0 AS DP, DA, NPSA, 0 AS ARR, 0 AS NPA, 1 AS STATUS, 'I' AS FLNAM, EMPNAME, ' " & _
-                            FinYear & "' AS FINYR, 'Arrear By IPAS' AS REMARK, null AS TBL,null as updt, @PAO as PAO " & _
+                            reportFinYear & "' AS FINYR, 'Arrear By IPAS' AS REMARK, null AS TBL,null as updt, @PAO as PAO " & _
                             " FROM         NpsReport " & _
-                            " WHERE     (NPSA > 0) AND Year = " & ReportMonth1 & " AND Month =" & fRow
+                            " WHERE     (NPSA > 0) AND Year = " & reportYear & " AND Month =" & reportMonth
                         UpdateCommand2 = New SqlClient.SqlCommand(sqlQuery1, conn, tran)
                         UpdateCommand2.CommandType = CommandType.Text
                         UpdateCommand2.Parameters.AddWithValue("@PAO", If(pPAO, ""))
@@ -147,7 +144,7 @@ Public Class frmMonthYear
 
                     ' This drops NPS rows with a zero amount for this month, such as regular
                     ' entries whose NPS was 0.
-                    sqlQuery = " DELETE FROM NPS WHERE   amt = 0 AND PYear =" & ReportMonth1 & " AND PMonth = " & fRow
+                    sqlQuery = " DELETE FROM NPS WHERE   amt = 0 AND PYear =" & reportYear & " AND PMonth = " & reportMonth
                     Dim uCommand As New SqlClient.SqlCommand(sqlQuery, conn, tran)
                     uCommand.CommandType = CommandType.Text
                     uCommand.ExecuteNonQuery()
