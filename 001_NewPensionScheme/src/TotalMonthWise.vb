@@ -15,7 +15,7 @@ Public Class TotalMonthWise
             Using sqlconData As New SqlClient.SqlConnection(ServerAdd)
 
 
-                Dim dt As New DataSet
+                Dim ds As New DataSet
                 Dim sqltrandata As New SqlClient.SqlDataAdapter
 
                 Dim sqlcom As SqlClient.SqlCommand
@@ -24,10 +24,10 @@ Public Class TotalMonthWise
                 sqlcom.CommandType = CommandType.StoredProcedure
                 sqltrandata.SelectCommand = sqlcom
 
-                sqltrandata.Fill(dt)
-                GListBox.DataSource = (dt.Tables(0))
+                sqltrandata.Fill(ds)
+                GListBox.DataSource = ds.Tables(0)
                 GListBox.AutoResizeColumns()
-                TextBox1.Text = "Total No Of Records are " & dt.Tables(0).Rows.Count
+                TextBox1.Text = "Total No Of Records are " & ds.Tables(0).Rows.Count
 
 
                 sqlconData.Close()

@@ -35,12 +35,12 @@ Public Class Total_Month_Wise_Uploaded_Data
         ' The row comes from r, which RowEnter sets, not from e.RowIndex. Column 0 must hold the
         ' year and column 1 the month.
         Dim row As DataGridViewRow = GListBox.Rows(r)
-        Dim c1, c2 As DataGridViewCell
-        c1 = row.Cells(0)
-        c2 = row.Cells(1)
+        Dim cellYear, cellMonth As DataGridViewCell
+        cellYear = row.Cells(0)
+        cellMonth = row.Cells(1)
         ' pYear and pMonth are set before the detail form is created and shown.
-        pYear = c1.Value
-        pMonth = c2.Value
+        pYear = cellYear.Value
+        pMonth = cellMonth.Value
         Dim omonth As New frmmonthwiseuploadedlist
         omonth.Show()
 

@@ -104,9 +104,9 @@ Public Class frmEmployeeAtGlance
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            Dim tmp As String
-            tmp = MsgBox("Are You Sure to Update ", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
-            If tmp = vbYes Then
+            Dim answer As MsgBoxResult
+            answer = MsgBox("Are You Sure to Update ", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+            If answer = vbYes Then
                 Using con As New SqlClient.SqlConnection(ServerAdd)
                     con.Open()
                     ' The key is ComboBox1.Text, so a typed number not in the list is used as is.
@@ -126,9 +126,9 @@ Public Class frmEmployeeAtGlance
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Try
-            Dim tmp As String
-            tmp = MsgBox("Are You Sure to Audit has been Complete ", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
-            If tmp = vbYes Then
+            Dim answer As MsgBoxResult
+            answer = MsgBox("Are You Sure to Audit has been Complete ", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+            If answer = vbYes Then
                 Using con As New SqlClient.SqlConnection(ServerAdd)
                     con.Open()
                     Dim cmd As New SqlClient.SqlCommand("begin tran t1 UPDATE    EmpDetail SET  cur_stat = @Status WHERE     ([NPS Number] = @PPAN) commit tran t1", con)
@@ -149,9 +149,8 @@ Public Class frmEmployeeAtGlance
     
     Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles ComboBox1.KeyPress
         'Allowing User to Enter Numeric and Some controls keys 
-        If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
-            ' Enter (13), Backspace (8) and characters IsNumeric accepts get through. Every other
-            ' keystroke is dropped. This filters keys only, not pasted text.
+        If e.KeyChar <> ControlChars.Cr AndAlso e.KeyChar <> ControlChars.Back AndAlso Not IsNumeric(e.KeyChar) Then
+            ' This filters keys only, not pasted text.
             e.Handled = True
         End If
     End Sub
@@ -162,24 +161,23 @@ Public Class frmEmployeeAtGlance
         Try
 
             Using con As New SqlClient.SqlConnection(ServerAdd)
-                Dim ds As New DataSet
-                Dim da21, da22, da41, da42, da43 As New SqlClient.SqlDataAdapter
-                Dim cmd2, cmd4 As SqlClient.SqlCommand
-                Dim ds11, ds12, ds21, ds22, ds23 As New DataSet
+                Dim edpAdapter, uploadedAdapter As New SqlClient.SqlDataAdapter
+                Dim edpCmd, uploadedCmd As SqlClient.SqlCommand
+                Dim edpData, uploadedData As New DataSet
                 con.Open()
-                cmd2 = New SqlClient.SqlCommand("spPPANWisedatafromNPSTable", con)
-                cmd2.CommandType = CommandType.StoredProcedure
-                cmd2.Parameters.Add(New SqlClient.SqlParameter("@PPAN", ComboBox1.Text))
-                da21.SelectCommand = cmd2
-                da21.Fill(ds11)
-                GListBox.DataSource = ds11.Tables(0)
+                edpCmd = New SqlClient.SqlCommand("spPPANWisedatafromNPSTable", con)
+                edpCmd.CommandType = CommandType.StoredProcedure
+                edpCmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", ComboBox1.Text))
+                edpAdapter.SelectCommand = edpCmd
+                edpAdapter.Fill(edpData)
+                GListBox.DataSource = edpData.Tables(0)
                 GListBox.AutoResizeColumns()
-                cmd4 = New SqlClient.SqlCommand("spPPANWisedatafromNSDLUploadTable", con)
-                cmd4.CommandType = CommandType.StoredProcedure
-                cmd4.Parameters.Add(New SqlClient.SqlParameter("@PPAN", ComboBox1.Text))
-                da43.SelectCommand = cmd4
-                da43.Fill(ds23)
-                DataGridView4.DataSource = ds23.Tables(0)
+                uploadedCmd = New SqlClient.SqlCommand("spPPANWisedatafromNSDLUploadTable", con)
+                uploadedCmd.CommandType = CommandType.StoredProcedure
+                uploadedCmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", ComboBox1.Text))
+                uploadedAdapter.SelectCommand = uploadedCmd
+                uploadedAdapter.Fill(uploadedData)
+                DataGridView4.DataSource = uploadedData.Tables(0)
                 DataGridView4.AutoResizeColumns()
                 con.Close()
             End Using
@@ -190,7 +188,7 @@ Public Class frmEmployeeAtGlance
     End Sub
 
     Private Sub ComboBox3_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles ComboBox3.KeyPress
-        If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
+        If e.KeyChar <> ControlChars.Cr AndAlso e.KeyChar <> ControlChars.Back AndAlso Not IsNumeric(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -198,21 +196,21 @@ Public Class frmEmployeeAtGlance
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
         Try
             Using con As New SqlClient.SqlConnection(ServerAdd)
-                Dim ds11, ds12, ds21, ds22 As New DataSet
-                Dim da21, da22, da41, da42 As New SqlClient.SqlDataAdapter
-                Dim cmd2 As SqlClient.SqlCommand
+                Dim ds As New DataSet
+                Dim da As New SqlClient.SqlDataAdapter
+                Dim cmd As SqlClient.SqlCommand
                 con.Open()
                 ' Label11 is hidden in this mode, but GListBox_Paint keeps rewriting it.
                 Label11.Visible = False
-                cmd2 = New SqlClient.SqlCommand("spPRANWisedatafromNPSTABLE", con)
-                cmd2.CommandType = CommandType.StoredProcedure
-                cmd2.Parameters.Add(New SqlClient.SqlParameter("@PRAN", ComboBox3.Text))
-                da21.SelectCommand = cmd2
-                da21.Fill(ds11)
-                GListBox.DataSource = ds11.Tables(0)
+                cmd = New SqlClient.SqlCommand("spPRANWisedatafromNPSTABLE", con)
+                cmd.CommandType = CommandType.StoredProcedure
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@PRAN", ComboBox3.Text))
+                da.SelectCommand = cmd
+                da.Fill(ds)
+                GListBox.DataSource = ds.Tables(0)
                 GListBox.AutoResizeColumns()
                 ' GListBox_Paint overwrites this text on the grid's next repaint.
-                Label5.Text = "Total No Of Records are " & ds11.Tables(0).Rows.Count
+                Label5.Text = "Total No Of Records are " & ds.Tables(0).Rows.Count
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -236,8 +234,6 @@ Public Class frmEmployeeAtGlance
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button4.Click
         Me.Cursor = Cursors.WaitCursor
-        ' For account 123 the title passed is " PPAN 123 EDP Data Details", leading space
-        ' included.
         ExporttoExcel(GListBox, " PPAN " + ComboBox1.Text + " EDP Data Details")
         Me.Cursor = Cursors.Default
     End Sub
@@ -313,7 +309,7 @@ Public Class frmEmployeeAtGlance
     End Sub
 
     ''' <summary>
-    ''' Same rules as GListBox_Paint. Column names must match what spPPANWisedatafromNPSTable
+    ''' Same rules as GListBox_Paint. Column names must match what spPPANWisedatafromNSDLUploadTable
     ''' returns.
     ''' </summary>
     Private Sub DataGridView4_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles DataGridView4.Paint

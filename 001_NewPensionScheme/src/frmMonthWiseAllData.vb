@@ -51,8 +51,6 @@ Public Class frmMonthWiseAllData
         Dim celName As DataGridViewCell = row.Cells(1)
         Dim celPRAN As DataGridViewCell = row.Cells(9)
         Dim celDOJ As DataGridViewCell = row.Cells(10)
-        Dim celCType As DataGridViewCell = row.Cells(11)
-        Dim celDOPro As DataGridViewCell = row.Cells(12)
 
         pPPAN = celPPAN.Value
         ' A DBNull cell gives an empty string from ToString, so null values become "N/A".

@@ -12,30 +12,30 @@ Public Class frmPPANWiseLedger
         TextBox5.Text = pPRAN
         Try
             Using con As New SqlClient.SqlConnection(ServerAdd)
-                Dim ds11, ds23 As New DataSet
-                Dim da21, da43 As New SqlClient.SqlDataAdapter
-                Dim cmd2, cmd4 As SqlClient.SqlCommand
+                Dim edpData, uploadedData As New DataSet
+                Dim edpAdapter, uploadedAdapter As New SqlClient.SqlDataAdapter
+                Dim edpCmd, uploadedCmd As SqlClient.SqlCommand
                 con.Open()
                 ' The same two procedures as Employees Detail at a Glance: rows entered, then rows
                 ' uploaded.
-                cmd2 = New SqlClient.SqlCommand("spPPANWisedatafromNPSTable", con)
-                cmd2.CommandType = CommandType.StoredProcedure
-                cmd2.Parameters.Add(New SqlClient.SqlParameter("@PPAN", pPPAN))
-                da21.SelectCommand = cmd2
-                da21.Fill(ds11)
-                GListBox.DataSource = ds11.Tables(0)
+                edpCmd = New SqlClient.SqlCommand("spPPANWisedatafromNPSTable", con)
+                edpCmd.CommandType = CommandType.StoredProcedure
+                edpCmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", pPPAN))
+                edpAdapter.SelectCommand = edpCmd
+                edpAdapter.Fill(edpData)
+                GListBox.DataSource = edpData.Tables(0)
                 GListBox.AutoResizeColumns()
-                Label6.Text = "Total " & CStr(ds11.Tables(0).Rows.Count) & " Rows Found"
-                Label7.Text = Totals(ds11.Tables(0), "Subcriber Contribution")
-                cmd4 = New SqlClient.SqlCommand("spPPANWisedatafromNSDLUploadTable", con)
-                cmd4.CommandType = CommandType.StoredProcedure
-                cmd4.Parameters.Add(New SqlClient.SqlParameter("@PPAN", pPPAN))
-                da43.SelectCommand = cmd4
-                da43.Fill(ds23)
-                DataGridView1.DataSource = ds23.Tables(0)
+                Label6.Text = "Total " & CStr(edpData.Tables(0).Rows.Count) & " Rows Found"
+                Label7.Text = Totals(edpData.Tables(0), "Subcriber Contribution")
+                uploadedCmd = New SqlClient.SqlCommand("spPPANWisedatafromNSDLUploadTable", con)
+                uploadedCmd.CommandType = CommandType.StoredProcedure
+                uploadedCmd.Parameters.Add(New SqlClient.SqlParameter("@PPAN", pPPAN))
+                uploadedAdapter.SelectCommand = uploadedCmd
+                uploadedAdapter.Fill(uploadedData)
+                DataGridView1.DataSource = uploadedData.Tables(0)
                 DataGridView1.AutoResizeColumns()
-                Label8.Text = "Total " & CStr(ds23.Tables(0).Rows.Count) & " Rows Found"
-                Label9.Text = Totals(ds23.Tables(0), "Subscriber Contribution")
+                Label8.Text = "Total " & CStr(uploadedData.Tables(0).Rows.Count) & " Rows Found"
+                Label9.Text = Totals(uploadedData.Tables(0), "Subscriber Contribution")
                 con.Close()
             End Using
         Catch ex As Exception

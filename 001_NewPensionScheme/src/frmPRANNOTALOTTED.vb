@@ -147,19 +147,19 @@ Public Class frmPRANNOTALOTTED
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            Dim ans As String
+            Dim ans As MsgBoxResult
             Dim row As DataGridViewRow = Me.GListBox.Rows(r)
-            Dim slno As DataGridViewCell = row.Cells(0)
-            Dim pran As DataGridViewCell = row.Cells(1)
-            Dim nm As DataGridViewCell = row.Cells(2)
-            Dim old As DataGridViewCell = row.Cells(3)
-            Dim ni As DataGridViewCell = row.Cells(4)
+            Dim ppanCell As DataGridViewCell = row.Cells(0)
+            Dim nameCell As DataGridViewCell = row.Cells(1)
+            Dim oldPranCell As DataGridViewCell = row.Cells(2)
+            Dim newPranCell As DataGridViewCell = row.Cells(3)
+            Dim billUnitCell As DataGridViewCell = row.Cells(4)
 
-            Dim PPAN As String = slno.Value
-            Dim NAME As String = pran.Value
-            Dim oldPAN As String = nm.Value
-            Dim pRANNUMBER As String = old.Value
-            Dim nIs As String = ni.Value
+            Dim PPAN As String = ppanCell.Value
+            Dim NAME As String = nameCell.Value
+            Dim oldPran As String = oldPranCell.Value
+            Dim newPran As String = newPranCell.Value
+            Dim billUnit As String = billUnitCell.Value
             Try
                 Using Con As New SqlClient.SqlConnection(ServerAdd)
                     Dim Ds As New DataSet
@@ -171,7 +171,7 @@ Public Class frmPRANNOTALOTTED
                     cMD.CommandType = CommandType.Text
                     ' A null PRAN cell is sent as an empty string, so the duplicate check still
                     ' runs.
-                    cMD.Parameters.Add(New SqlClient.SqlParameter("@pran", If(pRANNUMBER, "")))
+                    cMD.Parameters.Add(New SqlClient.SqlParameter("@pran", If(newPran, "")))
                     Da.SelectCommand = cMD
                     Da.Fill(Ds)
                     ' Any existing employee with this PRAN stops the update; only the first match
@@ -189,37 +189,31 @@ Public Class frmPRANNOTALOTTED
                 MsgBox(ex.Message)
                 Exit Sub
             End Try
-            ans = MsgBox("Save Data which detail as below " & vbCrLf & PPAN & vbCrLf & NAME & vbCrLf & oldPAN & vbCrLf & pRANNUMBER & vbCrLf & nIs, MsgBoxStyle.YesNo)
-            ' ans holds the text "6" when Yes is chosen, because MsgBoxResult.Yes converts to its
-            ' number, 6; any other answer skips the update.
-            If CDbl(ans) = 6 Then
+            ans = MsgBox("Save Data which detail as below " & vbCrLf & PPAN & vbCrLf & NAME & vbCrLf & oldPran & vbCrLf & newPran & vbCrLf & billUnit, MsgBoxStyle.YesNo)
+            If ans = MsgBoxResult.Yes Then
                 Using Conx As New SqlClient.SqlConnection(ServerAdd)
                     Conx.Open()
-                    Dim Ds As New DataSet
-                    Dim Da As New SqlClient.SqlDataAdapter
                     Dim Cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand("spUpdatePRAN", Conx)
                     Cmd.CommandType = CommandType.StoredProcedure
-                    Cmd.Parameters.Add(New SqlClient.SqlParameter("@pran", pRANNUMBER))
+                    Cmd.Parameters.Add(New SqlClient.SqlParameter("@pran", newPran))
                     Cmd.Parameters.Add(New SqlClient.SqlParameter("@nps", PPAN))
                     ' The two procedures run on one connection without a transaction, so if
                     ' spUpdatePranTable fails, the change from spUpdatePRAN stays.
                     Cmd.ExecuteNonQuery()
-                    Dim Ds1 As New DataSet
-                    Dim Da1 As New SqlClient.SqlDataAdapter
                     Dim Cmd1 As SqlClient.SqlCommand = New SqlClient.SqlCommand("spUpdatePranTable", Conx)
                     Cmd1.CommandType = CommandType.StoredProcedure
-                    PPAN = slno.Value
-                    NAME = pran.Value
-                    oldPAN = nm.Value
-                    pRANNUMBER = old.Value
-                    nIs = ni.Value
+                    PPAN = ppanCell.Value
+                    NAME = nameCell.Value
+                    oldPran = oldPranCell.Value
+                    newPran = newPranCell.Value
+                    billUnit = billUnitCell.Value
                     Cmd1.Parameters.Add(New SqlClient.SqlParameter("@PPAN", PPAN))
-                    Cmd1.Parameters.Add(New SqlClient.SqlParameter("@OLD", oldPAN))
-                    Cmd1.Parameters.Add(New SqlClient.SqlParameter("@new", pRANNUMBER))
+                    Cmd1.Parameters.Add(New SqlClient.SqlParameter("@OLD", oldPran))
+                    Cmd1.Parameters.Add(New SqlClient.SqlParameter("@new", newPran))
                     ' The timestamp comes from the client machine's clock, not the server's.
                     Cmd1.Parameters.Add(New SqlClient.SqlParameter("@DT", Now))
                     Cmd1.Parameters.Add(New SqlClient.SqlParameter("@nm", NAME))
-                    Cmd1.Parameters.Add(New SqlClient.SqlParameter("@PAO", nIs))
+                    Cmd1.Parameters.Add(New SqlClient.SqlParameter("@PAO", billUnit))
                     Cmd1.ExecuteNonQuery()
                     Conx.Close()
                 End Using

@@ -22,24 +22,24 @@ Public Class frmUpdateBillUnit
     End Sub
 
     ''' <summary>
-    ''' Only digits, Enter (13) and Backspace (8) reach the box. Every other key is swallowed.
+    ''' Only digits, Enter and Backspace reach the box. Every other key is swallowed.
     ''' </summary>
     Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
-        If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
+        If e.KeyChar <> ControlChars.Cr AndAlso e.KeyChar <> ControlChars.Back AndAlso Not IsNumeric(e.KeyChar) Then
             e.Handled = True
         End If
 
     End Sub
 
     Private Sub ComboBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.Leave
-        Dim msg As Integer
+        Dim answer As MsgBoxResult
         ' SelectedIndex -1 means the typed text matches no list entry. The boxes are cleared so
         ' they do not show another employee's data.
         If ComboBox1.SelectedIndex = -1 Then
             TextBox1.Text = ""
             TextBox2.Text = ""
-            msg = MsgBox("Value Not Found Enter Value Again", MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
-            If msg = MsgBoxResult.Yes Then
+            answer = MsgBox("Value Not Found Enter Value Again", MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
+            If answer = MsgBoxResult.Yes Then
                 ComboBox1.Focus()
             Else
                 Exit Sub
@@ -79,7 +79,7 @@ Public Class frmUpdateBillUnit
     ''' step.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim mg As String, mcmd As SqlCommand, mda As SqlDataAdapter, ds As DataSet
+        Dim answer As MsgBoxResult, mcmd As SqlCommand, mda As SqlDataAdapter, ds As DataSet
         If ComboBox1.SelectedIndex = -1 Then
             MsgBox("PPAN is Not in Record")
             Exit Sub
@@ -92,8 +92,8 @@ Public Class frmUpdateBillUnit
         End If
         If Button1.Text = "Save PRAN" Then
             If Trim(TextBox2.Text) = "" Then
-                mg = MsgBox("Are You Sure to Save EMPTY PRAN", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question)
-                If mg = vbNo Then
+                answer = MsgBox("Are You Sure to Save EMPTY PRAN", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question)
+                If answer = vbNo Then
                     Button1.Text = "Change PRAN"
                     TextBox2.Enabled = False
                     Exit Sub
@@ -137,7 +137,6 @@ Public Class frmUpdateBillUnit
                     End If
                 End If
                 mconn1.Open()
-                Dim ds1 As New DataSet, mda1 As New SqlDataAdapter
                 Dim mcmd1 As SqlCommand
                 mcmd1 = New SqlCommand("spUpdatePRAN", mconn1)
                 mcmd1.CommandType = CommandType.StoredProcedure
@@ -165,7 +164,7 @@ Public Class frmUpdateBillUnit
     End Sub
 
     Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
-        If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
+        If e.KeyChar <> ControlChars.Cr AndAlso e.KeyChar <> ControlChars.Back AndAlso Not IsNumeric(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub

@@ -34,22 +34,22 @@ Public Class frmlistofedpandnsdl
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim st As String
-        ' The sort key is concatenated into ORDER BY, so st must only ever take one of these fixed
+        Dim sortKey As String
+        ' The sort key is concatenated into ORDER BY, so it must only ever take one of these fixed
         ' values.
         If RadioButton1.Checked = True Then
-            st = "nps.npsnumber"
+            sortKey = "nps.npsnumber"
         ElseIf RadioButton2.Checked = True Then
-            st = "allempdetail.pran"
+            sortKey = "allempdetail.pran"
         ElseIf RadioButton3.Checked = True Then
-            st = "nps.empname"
+            sortKey = "nps.empname"
         ElseIf RadioButton4.Checked = True Then
-            st = "nps.billunit"
+            sortKey = "nps.billunit"
         ElseIf RadioButton5.Checked = True Then
             ' A select alias is accepted in ORDER BY, though it would not be in GROUP BY.
-            st = " [Total Amount from EMP]"
+            sortKey = " [Total Amount from EMP]"
         ElseIf RadioButton6.Checked = True Then
-            st = " allempdetail.emp_name"
+            sortKey = " allempdetail.emp_name"
         Else
             MsgBox("Select Report Type")
             Exit Sub
@@ -68,7 +68,7 @@ Public Class frmlistofedpandnsdl
                                                         "allEMPDETAIL.emp_name AS [Emp Name at NSDL Site] " & _
                                                         "FROM         NPS LEFT OUTER JOIN allEMPDETAIL ON NPS.NpsNumber = allEMPDETAIL.[NPS Number] " & _
                                                         "GROUP BY NPS.NpsNumber, NPS.EmpName, NPS.BillUnit, allEMPDETAIL.PRAN, allEMPDETAIL.emp_name " & _
-                                                        "ORDER BY " & st, Connection)
+                                                        "ORDER BY " & sortKey, Connection)
             scmd.CommandType = CommandType.Text
 
             sd.SelectCommand = scmd

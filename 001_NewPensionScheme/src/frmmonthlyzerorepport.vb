@@ -1,6 +1,4 @@
 Imports System.Windows.Forms
-Imports System.Data.OleDb
-Imports MySql.Data.MySqlClient
 Imports System.Data.SqlClient
 
 Public Class frmmonthlyzerorepport
