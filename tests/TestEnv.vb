@@ -60,7 +60,7 @@ Public Module TestEnv
         Dim data As String = Path.Combine(Path.GetTempPath(), "nps-tests-" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(data)
         Dim exe As String = Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "SqlServer.exe")
-        Dim schema As String = Path.Combine(Root, "001_NewPensionScheme", "src", "NewPensionScheme.sql")
+        Dim schema As String = Path.Combine(Root, "NewPensionScheme", "NewPensionScheme.sql")
         Dim info As New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" ""{3}""", exe, port, data, schema))
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
