@@ -208,7 +208,7 @@ Module DATABASEModule
         Return True
     End Function
 
-    Public Function SumofDataGridCell(ByRef DataGridView1 As Object) As String
+    Public Function SumofDataGridCell(ByVal DataGridView1 As Object) As String
         Dim cellIdx As Integer
         Dim total As Decimal = 0
         Dim cellValue As String
