@@ -177,8 +177,6 @@ Partial Public Class ReportModule
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
-            ' The ledger rows are copied into the DataSet by Fill. The connection is only needed
-            ' until the report is bound, and the report reads from the DataSet afterwards.
             Try
                 Using cn As New SqlClient.SqlConnection(DATABASEModule.ServerAdd)
                     Dim ds As New DataSet
@@ -194,8 +192,6 @@ Partial Public Class ReportModule
                     da.SelectCommand = Cmd
                     da.Fill(ds)
                     Dim rptEmp As New Ledger_of_All_Employee
-                    ' Tables(0) requires the procedure to return at least one result set. If it
-                    ' returns none, Fill creates no table and this line throws.
                     rptEmp.SetDataSource(ds.Tables(0))
                     rptEmp.PrintOptions.PaperSize = PaperSize.PaperLegal
                     rptEmp.PrintOptions.PaperOrientation = PaperOrientation.Landscape

@@ -28,8 +28,6 @@ Partial Public Class ReportModule
 
 
                 Dim objrpt As New List_of_Employees
-                ' Binds the first result set. A query or procedure that returns no result set leaves
-                ' Tables empty, and Tables(0) throws.
                 objrpt.SetDataSource(ds.Tables(0))
                 objrpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                 objrpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
@@ -37,8 +35,6 @@ Partial Public Class ReportModule
                 frm.CrystalReportViewer3.ReportSource = Nothing
 
                 frm.CrystalReportViewer3.ReportSource = objrpt
-                ' The viewer is non-modal and reads from the already filled DataSet. Closing the
-                ' connection after Show does not empty the report.
                 frm.Show()
                 MyConnection.Close()
                 MyConnection.Dispose()
